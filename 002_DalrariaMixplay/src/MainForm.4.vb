@@ -1,0 +1,13 @@
+Imports System.ComponentModel
+Imports System.Security.Cryptography
+Imports Dalraria.Mixplay.Mpa
+
+
+Partial Public Class MainForm
+    Inherits System.Windows.Forms.Form
+
+#Region " Windows Form Designer generated code "
+
+#End Region
+
+End Class
