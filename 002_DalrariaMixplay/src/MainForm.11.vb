@@ -105,27 +105,27 @@ Partial Public Class MainForm
 					Dim songNode As Xml.XmlNode = xml.CreateElement("MEDIAITEM")
 					With songNode.Attributes()
 						.Append(xml.CreateAttribute("name"))
-						.Item("name").Value = songItem.Text
+						.ItemOf("name").Value = songItem.Text
 						.Append(xml.CreateAttribute("path"))
-						.Item("path").Value = songItem.Media.sourceURL
+						.ItemOf("path").Value = songItem.Media.sourceURL
 						.Append(xml.CreateAttribute("volume"))
-						.Item("volume").Value = songItem.Volume.ToString()
+						.ItemOf("volume").Value = songItem.Volume.ToString()
 						.Append(xml.CreateAttribute("begintime"))
 						' Times go out through ToLongTimeString and come back through
 						' DateTime.Parse in the current culture. The date part is lost:
 						' 09:30:00 is pasted as today at 09:30:00.
-						.Item("begintime").Value = songItem.BeginTime.ToLongTimeString()
+						.ItemOf("begintime").Value = songItem.BeginTime.ToLongTimeString()
 						' Использование позывного
 						.Append(xml.CreateAttribute("usejingle"))
-						.Item("usejingle").Value = False.ToString()
+						.ItemOf("usejingle").Value = False.ToString()
 						' Индекс позывного 
 						.Append(xml.CreateAttribute("jingleindex"))
-						.Item("jingleindex").Value = songItem.JingleIndex.ToString()
+						.ItemOf("jingleindex").Value = songItem.JingleIndex.ToString()
 						' Режим случайного плейлиста
 						.Append(xml.CreateAttribute("random"))
-						.Item("random").Value = songItem.IsRandom.ToString()
+						.ItemOf("random").Value = songItem.IsRandom.ToString()
 						.Append(xml.CreateAttribute("randomfolder"))
-						.Item("randomfolder").Value = songItem.RandomFolder
+						.ItemOf("randomfolder").Value = songItem.RandomFolder
 					End With
 					xml("MEDIAITEMS").AppendChild(songNode)
 				Next
@@ -136,25 +136,25 @@ Partial Public Class MainForm
 					Dim playlistNode As Xml.XmlNode = xml.CreateElement("PLAYLIST")
 					With playlistNode.Attributes
 						.Append(xml.CreateAttribute("name"))
-						.Item("name").Value = playlistItem.Playlist.name()
+						.ItemOf("name").Value = playlistItem.Playlist.name()
 						.Append(xml.CreateAttribute("title"))
-						.Item("title").Value = playlistItem.Text
+						.ItemOf("title").Value = playlistItem.Text
 						.Append(xml.CreateAttribute("path"))
-						.Item("path").Value = playlistItem.SourceURL
+						.ItemOf("path").Value = playlistItem.SourceURL
 						.Append(xml.CreateAttribute("volume"))
-						.Item("volume").Value = playlistItem.Settings.volume.ToString()
+						.ItemOf("volume").Value = playlistItem.Settings.volume.ToString()
 						.Append(xml.CreateAttribute("shuffle"))
-						.Item("shuffle").Value = playlistItem.Settings.getMode("shuffle").ToString()
+						.ItemOf("shuffle").Value = playlistItem.Settings.getMode("shuffle").ToString()
 						.Append(xml.CreateAttribute("autoRewind"))
-						.Item("autoRewind").Value = playlistItem.Settings.getMode("autoRewind").ToString()
+						.ItemOf("autoRewind").Value = playlistItem.Settings.getMode("autoRewind").ToString()
 						.Append(xml.CreateAttribute("loop"))
-						.Item("loop").Value = playlistItem.Settings.getMode("loop").ToString()
+						.ItemOf("loop").Value = playlistItem.Settings.getMode("loop").ToString()
 						.Append(xml.CreateAttribute("begintime"))
-						.Item("begintime").Value = playlistItem.BeginTime.ToLongTimeString()
+						.ItemOf("begintime").Value = playlistItem.BeginTime.ToLongTimeString()
 						.Append(xml.CreateAttribute("endtime"))
-						.Item("endtime").Value = playlistItem.EndTime.ToLongTimeString()
+						.ItemOf("endtime").Value = playlistItem.EndTime.ToLongTimeString()
 						.Append(xml.CreateAttribute("fadeouttime"))
-						.Item("fadeouttime").Value = playlistItem.FadeoutTime.ToLongTimeString()
+						.ItemOf("fadeouttime").Value = playlistItem.FadeoutTime.ToLongTimeString()
 					End With
 					xml("PLAYLISTS").AppendChild(playlistNode)
 				Next
@@ -234,7 +234,7 @@ Partial Public Class MainForm
 						With songNode.Attributes
 							Dim pageDay As DayOfWeek = selPage.Day
 							Dim jingleIndex As Int32 = 0
-							Dim fileSource As String = .Item("path").Value()
+							Dim fileSource As String = .ItemOf("path").Value()
 							' The item is added to the day's page before its other attributes
 							' are read. A node that throws midway therefore stays on the page
 							' with the values set so far, and the empty Catch moves on to the
@@ -243,14 +243,14 @@ Partial Public Class MainForm
 							 CType(WeekScheduler.SchedulerPages(pageDay).Songs.Items.Add( _
 							  New posControls.SongItem(fileSource)), posControls.SongItem)
 							fileItem.Day = pageDay
-							fileItem.Text = .Item("name").Value()
-							fileItem.BeginTime = DateTime.Parse(.Item("begintime").Value())
-							fileItem.Volume = CInt(.Item("volume").Value())
-							jingleIndex = CInt(.Item("jingleindex").Value())
+							fileItem.Text = .ItemOf("name").Value()
+							fileItem.BeginTime = DateTime.Parse(.ItemOf("begintime").Value())
+							fileItem.Volume = CInt(.ItemOf("volume").Value())
+							jingleIndex = CInt(.ItemOf("jingleindex").Value())
 							fileItem.JingleIndex = jingleIndex
 							' Обработка плейлиста
-							If CBool(.Item("random").Value()) = True Then
-								fileItem.SetRandom(.Item("randomfolder").Value())
+							If CBool(.ItemOf("random").Value()) = True Then
+								fileItem.SetRandom(.ItemOf("randomfolder").Value())
 							End If
 						End With
 					Catch
@@ -266,8 +266,8 @@ Partial Public Class MainForm
 					Try
 						With playlistNode.Attributes
 							Dim pageDay As DayOfWeek = selPage.Day
-							Dim source As String = .Item("path").Value()
-							Dim playlistName As String = .Item("name").Value()
+							Dim source As String = .ItemOf("path").Value()
+							Dim playlistName As String = .ItemOf("name").Value()
 							Dim playlistItem As posControls.PlaylistItem
 							' An empty path marks a Windows Media Player library playlist,
 							' found again by name; Item(0) takes the first playlist with that
@@ -283,14 +283,14 @@ Partial Public Class MainForm
 								playlistItem = CType(WeekScheduler.SchedulerPages(pageDay).Playlists.Items.Add( _
 								 New posControls.PlaylistItem(source)), posControls.PlaylistItem)
 							End If
-							playlistItem.Text = .Item("title").Value()
-							playlistItem.BeginTime = DateTime.Parse(.Item("begintime").Value())
-							playlistItem.EndTime = DateTime.Parse(.Item("endtime").Value())
-							playlistItem.FadeoutTime = DateTime.Parse(.Item("fadeouttime").Value())
-							playlistItem.Settings.volume = CInt(.Item("volume").Value())
-							playlistItem.Settings.setMode("shuffle", CBool(.Item("shuffle").Value()))
-							playlistItem.Settings.setMode("loop", CBool(.Item("loop").Value()))
-							playlistItem.Settings.setMode("autoRewind", CBool(.Item("autoRewind").Value()))
+							playlistItem.Text = .ItemOf("title").Value()
+							playlistItem.BeginTime = DateTime.Parse(.ItemOf("begintime").Value())
+							playlistItem.EndTime = DateTime.Parse(.ItemOf("endtime").Value())
+							playlistItem.FadeoutTime = DateTime.Parse(.ItemOf("fadeouttime").Value())
+							playlistItem.Settings.volume = CInt(.ItemOf("volume").Value())
+							playlistItem.Settings.setMode("shuffle", CBool(.ItemOf("shuffle").Value()))
+							playlistItem.Settings.setMode("loop", CBool(.ItemOf("loop").Value()))
+							playlistItem.Settings.setMode("autoRewind", CBool(.ItemOf("autoRewind").Value()))
 						End With
 					Catch
 					End Try

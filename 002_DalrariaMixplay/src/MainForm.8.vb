@@ -197,7 +197,7 @@ Partial Public Class MainForm
 #End Region
 
 #Region "Helper Functions"
-    Private Sub PreJinglePlayer_PlayStateChange(ByVal NewState As Integer)
+    Private Sub PreJinglePlayer_PlayStateChange(ByVal NewState As Integer) Handles PreJinglePlayer.PlayStateChange
         Select Case NewState
             Case 3
                 JingleListenButton.Enabled = False

@@ -21,6 +21,10 @@ Public Class ListBox
         MyBase.New()
         m_validator = New ListBoxValidator(Me)
         m_ListBoxItemCollection = New ListBoxItemCollection(Me)
+        ' Mono's ListViewItemCollection(owner) keeps a list of its own; the view is made to show
+        ' this one, as it does under .NET.
+        Dim itemsField As Reflection.FieldInfo = GetType(ListView).GetField("items", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        If itemsField IsNot Nothing Then itemsField.SetValue(Me, m_ListBoxItemCollection)
     End Sub
 
     <CategoryAttribute("Behavior"), _

@@ -3,6 +3,7 @@ using System.Diagnostics;
 using System.IO;
 using System.Runtime.CompilerServices;
 using System.Windows.Forms;
+using MainWindow = Dalraria.Mixplay.MainForm;
 
 namespace Dalraria.Mixplay.Startup
 {
