@@ -184,6 +184,7 @@ Partial Public Class MainForm
                     End If
 
                     newItem.SetRandom(dialog.RandomFolder)
+                    newItem.Media = GetRandomMedia(dialog.RandomFolder)
                     list.Items.Add(newItem)
 
                     Me.AddFileProgress.Value += 1

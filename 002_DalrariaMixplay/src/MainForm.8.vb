@@ -284,6 +284,7 @@ Partial Public Class MainForm
         If StartModule.LicenseProvider.LicenseType = LicenseType.DemoPeriod Then
             ' 1000 * 60 * 30 = 1,800,000 ms, which is 30 minutes.
             m_limitTimer = New Timers.Timer(1000 * 60 * 30)
+            m_limitTimer.SynchronizingObject = Me
             m_limitTimer.Start()
         End If
         ' Trim drops the trailing space when LicenseHeader is empty.

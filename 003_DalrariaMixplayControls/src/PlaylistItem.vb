@@ -145,7 +145,7 @@ Public Class PlaylistItem
 
     ' This runs on the background thread, and the owning control must be a ListBox or the cast
     ' throws. The owner is notified even when the playlist is empty.
-    CType(ListView, ListBox).OnEndCalculateDuration(Me)
+    If ListView IsNot Nothing Then CType(ListView, ListBox).OnEndCalculateDuration(Me)
 
   End Sub
 
