@@ -57,12 +57,13 @@ Friend Module UI
 
     Private Sub AnswerDialog(ByVal sender As Object, ByVal e As EventArgs)
         If m_answers.Count = 0 Then Return
+        Dim dialog As Form = Nothing
         For Each f As Form In Application.OpenForms
-            If f.Modal AndAlso f.Visible AndAlso f.OwnedForms.Length = 0 Then
-                m_answers.Dequeue()(f)
-                Return
-            End If
+            If f.Modal AndAlso f.Visible Then dialog = f
         Next
+        ' The answer runs from the dialog's message loop, so that the timer goes on answering
+        ' the dialogs that the answer itself opens.
+        If dialog IsNot Nothing Then dialog.BeginInvoke(m_answers.Dequeue(), dialog)
     End Sub
 
     ''' <summary>
@@ -78,9 +79,13 @@ Friend Module UI
                    End If
                    Dim name As ComboBox = CType(Member(owner, "fileNameComboBox"), ComboBox)
                    Dim open As Button = CType(Member(owner, "openSaveButton"), Button)
-                   name.Text = folder
-                   open.PerformClick()
-                   name.Text = If(names.Length = 1, names(0), """" & String.Join(""" """, names) & """")
+                   If names.Length = 1 Then
+                       name.Text = IO.Path.Combine(folder, names(0))
+                   Else
+                       name.Text = folder
+                       open.PerformClick()
+                       name.Text = """" & String.Join(""" """, names) & """"
+                   End If
                    open.PerformClick()
                End Sub
     End Function
@@ -99,6 +104,14 @@ Friend Module UI
             Application.DoEvents()
             Threading.Thread.Sleep(10)
         End While
+    End Sub
+
+    ''' <summary>
+    ''' Clicks a button or menu item of a form by its name.
+    ''' </summary>
+    Friend Sub Press(ByVal target As Object, ByVal name As String)
+        Dim control As Object = Member(target, name)
+        control.PerformClick()
     End Sub
 
     Friend Function Member(ByVal target As Object, ByVal name As String) As Object
@@ -131,13 +144,14 @@ Friend Module UI
     ''' <summary>
     ''' Opens the main window as the program does, on a fresh schedule file, past the demo dialog.
     ''' </summary>
-    Friend Function OpenMainWindow() As Dalraria.Mixplay.MainForm
-        If IO.File.Exists(ScheduleFile) Then IO.File.Delete(ScheduleFile)
+    Friend Function OpenMainWindow(Optional ByVal fresh As Boolean = True) As Dalraria.Mixplay.MainForm
+        If fresh AndAlso IO.File.Exists(ScheduleFile) Then IO.File.Delete(ScheduleFile)
         Dim window As New Dalraria.Mixplay.MainForm()
         window.Width = 1000
         window.Height = 750
         Answer(Dismiss)
         window.Show()
+        Application.DoEvents()
         Return window
     End Function
 
@@ -166,5 +180,23 @@ Friend Module UI
         Dim path As String = IO.Path.Combine(IO.Path.GetTempPath(), "mixplay-tests-" & Guid.NewGuid().ToString("N"))
         IO.Directory.CreateDirectory(path)
         Return path
+    End Function
+
+    ''' <summary>
+    ''' The first control of a type on a form, however deep.
+    ''' </summary>
+    Friend Function Find(Of T As Control)(ByVal parent As Control) As T
+        For Each c As Control In parent.Controls
+            If TypeOf c Is T Then Return CType(c, T)
+            Dim inner As T = Find(Of T)(c)
+            If inner IsNot Nothing Then Return inner
+        Next
+        Return Nothing
+    End Function
+
+    <Runtime.CompilerServices.Extension>
+    Friend Function Loaded(ByVal document As Xml.XmlDocument, ByVal file As String) As Xml.XmlDocument
+        document.Load(file)
+        Return document
     End Function
 End Module
