@@ -22,9 +22,13 @@ Public Class ListBox
         m_validator = New ListBoxValidator(Me)
         m_ListBoxItemCollection = New ListBoxItemCollection(Me)
         ' Mono's ListViewItemCollection(owner) keeps a list of its own; the view is made to show
-        ' this one, as it does under .NET.
+        ' this one, and to hear of its changes, as it does under .NET.
         Dim itemsField As Reflection.FieldInfo = GetType(ListView).GetField("items", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-        If itemsField IsNot Nothing Then itemsField.SetValue(Me, m_ListBoxItemCollection)
+        If itemsField IsNot Nothing Then
+            Dim changedField As Reflection.FieldInfo = GetType(ListViewItemCollection).GetField("Changed", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+            changedField.SetValue(m_ListBoxItemCollection, changedField.GetValue(itemsField.GetValue(Me)))
+            itemsField.SetValue(Me, m_ListBoxItemCollection)
+        End If
     End Sub
 
     <CategoryAttribute("Behavior"), _

@@ -111,7 +111,11 @@ Friend Module UI
     ''' </summary>
     Friend Sub Press(ByVal target As Object, ByVal name As String)
         Dim control As Object = Member(target, name)
-        control.PerformClick()
+        If TypeOf control Is MenuItem Then
+            CType(control, MenuItem).PerformClick()
+        Else
+            CType(control, Button).PerformClick()
+        End If
     End Sub
 
     Friend Function Member(ByVal target As Object, ByVal name As String) As Object
