@@ -81,6 +81,7 @@ Partial Public Class MainForm
         m_JingleFileName = System.IO.Path.GetFullPath(System.Configuration.ConfigurationSettings.AppSettings("JinglePlaylist"))
 
         m_Timer = New Dalraria.Mixplay.Controls.Timer(1000)
+        m_Timer.SynchronizingObject = Me
     End Sub
 
     ' Форма переопределяет метод Dispose для очистки списка компонентов.

@@ -92,10 +92,12 @@ Namespace AxWMPLib
             Return m_player.newPlaylist(bstrName, bstrURL)
         End Function
 
-        ' Calls from other threads wait for the control's own thread, as with the ActiveX control.
+        ' Calls from other threads wait for the control's own thread (its form's while it has no
+        ' handle yet), as with the ActiveX control.
         Private Sub Run(ByVal action As MethodInvoker)
-            If IsHandleCreated AndAlso InvokeRequired Then
-                Invoke(action)
+            Dim owner As Control = If(IsHandleCreated OrElse ContainingControl Is Nothing, Me, ContainingControl)
+            If owner.InvokeRequired Then
+                owner.Invoke(action)
             Else
                 action()
             End If
