@@ -69,6 +69,7 @@ Public Class PlayerTests
                    Dim song As ListBoxItem = page.Songs.Items(0)
                    Dim past As PlaylistItem = CType(page.Playlists.Items(0), PlaylistItem)
                    Dim current As PlaylistItem = CType(page.Playlists.Items.Add(New PlaylistItem(past.SourceURL)), PlaylistItem)
+                   UI.AtSecondStart()
                    song.BeginTime = Now.AddSeconds(2)
                    past.BeginTime = Now.AddHours(-3)
                    past.EndTime = Now.AddHours(-2)
@@ -98,6 +99,7 @@ Public Class PlayerTests
                    scheduler.Jingles.Add(New JingleItem(UI.Wave(UI.NewFolder(), "jingle", 1)))
                    Dim song As SongItem = CType(scheduler.TodayPage.Songs.Items(0), SongItem)
                    song.JingleIndex = 1
+                   UI.AtSecondStart()
                    song.BeginTime = Now.AddSeconds(2)
                    window.Timer.Start()
                    UI.Pump(2600)
@@ -115,6 +117,7 @@ Public Class PlayerTests
         UI.Run(Sub()
                    Dim window As Dalraria.Mixplay.MainForm = WindowWithSongAndPlaylist(1)
                    Dim playlist As PlaylistItem = CType(Scheduler(window).TodayPage.Playlists.Items(0), PlaylistItem)
+                   UI.AtSecondStart()
                    playlist.BeginTime = Now.AddSeconds(2)
                    playlist.EndTime = Now.AddSeconds(5)
                    playlist.FadeoutTime = Date.Today.AddSeconds(2)
@@ -140,9 +143,7 @@ Public Class PlayerTests
                    Player(window, 2).settings.volume = 50
                    Dim fades As Func(Of Integer, Double, Boolean) = Function(length, secondsAhead)
                                                                        GetType(Dalraria.Mixplay.MainForm).GetField("m_FadeTime", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(window, length)
-                                                                       While Now.Millisecond > 500
-                                                                           Threading.Thread.Sleep(20)
-                                                                       End While
+                                                                       UI.AtSecondStart()
                                                                        Return CBool(UI.Call(window, "ВключитьЗатухание", Now.AddSeconds(secondsAhead)))
                                                                    End Function
                    Assert.False(fades(5, 6))

@@ -9,8 +9,12 @@ Public Class StartupTests
     <Fact>
     Public Sub StartShowsTodaysPageBehindTheDemoDialog()
         UI.Run(Sub()
-                   Dim startup As Type = GetType(Dalraria.Mixplay.MainForm).Assembly.GetType("X")
-                   startup = Reflection.Assembly.Load("Mixplay").GetType("Dalraria.Mixplay.Startup.Startup")
+                   Dim startup As Type = Reflection.Assembly.Load("Mixplay").GetType("Dalraria.Mixplay.Startup.Startup")
+                   UI.Call(startup, "UpdateTipFilePath")
+                   Dim config As New Xml.XmlDocument()
+                   config.Load(IO.Path.Combine(IO.Path.GetDirectoryName(startup.Assembly.Location), "Mixplay.exe.config"))
+                   Dim tips As String = config.SelectSingleNode("//appSettings/add[@key='TipsFile']/@value").Value
+                   Assert.True(IO.Path.IsPathRooted(tips) AndAlso IO.File.Exists(tips))
                    UI.Call(startup, "InitializeComponent")
                    Dim window As Dalraria.Mixplay.MainForm = CType(UI.Member(startup, "MainWindow"), Dalraria.Mixplay.MainForm)
                    Dim demoSeen As Boolean
@@ -18,21 +22,42 @@ Public Class StartupTests
                                  demoSeen = TypeOf f Is Dalraria.Mixplay.DemoDialog
                                  f.Close()
                              End Sub)
-                   Console.Error.WriteLine("T1")
                    window.Show()
-                   Console.Error.WriteLine("T2")
                    Dim scheduler As WeekScheduler = CType(UI.Member(window, "WeekScheduler"), WeekScheduler)
                    Assert.True(demoSeen)
                    Assert.Same(scheduler.TodayPage, scheduler.SelectedPage)
                    Assert.EndsWith("DEMO VERSION", window.Text)
                    Dim tray As NotifyIcon = CType(UI.Member(startup, "NotifyIcon"), NotifyIcon)
-                   Assert.Equal(5, tray.ContextMenu.MenuItems.Count)
-                   window.Timer.Start()
+                   Dim menu As Menu.MenuItemCollection = tray.ContextMenu.MenuItems
+                   Assert.Equal("Включить отсчет времени|Выключить отсчет времени|-|Открыть окно программы|Выход", String.Join("|", menu.Cast(Of MenuItem)().Select(Function(m) m.Text)))
+                   Dim idle As Icon = tray.Icon
+                   menu(0).PerformClick()
                    Assert.True(window.Timer.IsActive)
-                   window.Timer.Stop()
-                   Console.Error.WriteLine("T3")
+                   Assert.NotSame(idle, tray.Icon)
+                   UI.Call(startup, "NotifyMenu_Popup", Nothing, EventArgs.Empty)
+                   Assert.False(menu(0).Enabled)
+                   Assert.True(menu(1).Enabled)
+                   menu(1).PerformClick()
+                   Assert.False(window.Timer.IsActive)
                    window.Hide()
-                   Console.Error.WriteLine("T4")
                End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ASecondCopyIsFoundByItsProcessName()
+        Dim startup As Type = Reflection.Assembly.Load("Mixplay").GetType("Dalraria.Mixplay.Startup.Startup")
+        Dim name As String = "mix" & Guid.NewGuid().ToString("N").Substring(0, 8)
+        Dim program As String = IO.Path.Combine(UI.NewFolder(), name)
+        IO.File.Copy("/bin/sleep", program)
+        Process.Start("chmod", "+x " & program).WaitForExit()
+        Dim copies As New List(Of Process)
+        Try
+            copies.Add(Process.Start(program, "30"))
+            Assert.False(CBool(UI.Call(startup, "CheckForDuplicateProcess", name)))
+            copies.Add(Process.Start(program, "30"))
+            Assert.True(CBool(UI.Call(startup, "CheckForDuplicateProcess", name)))
+        Finally
+            copies.ForEach(Sub(p) p.Kill())
+        End Try
     End Sub
 End Class

@@ -203,4 +203,14 @@ Friend Module UI
         document.Load(file)
         Return document
     End Function
+
+    ''' <summary>
+    ''' Waits for the start of a second, so that a timer of one second started now ticks early
+    ''' in each of the seconds that follow.
+    ''' </summary>
+    Friend Sub AtSecondStart()
+        While Now.Millisecond > 100
+            Threading.Thread.Sleep(5)
+        End While
+    End Sub
 End Module
