@@ -378,7 +378,11 @@ namespace Dalraria.Mixplay.Startup
             {
                 // Equals here is case-sensitive and ignores which user or session owns the
                 // process.
-                if (plist[j].ProcessName.Equals(processName))
+                // Under Mono another copy is named after the runtime; its command line names the
+                // program.
+                string commandLine = "/proc/" + plist[j].Id + "/cmdline";
+                if (plist[j].ProcessName.Equals(processName)
+                    || (plist[j].ProcessName.StartsWith("mono") && File.Exists(commandLine) && File.ReadAllText(commandLine).Contains(processName + ".exe")))
                     i += 1;
             }
             if (i > 1)

@@ -44,18 +44,17 @@ Public Class StartupTests
     End Sub
 
     <Fact>
-    Public Sub ASecondCopyIsFoundByItsProcessName()
+    Public Sub ASecondCopyUnderMonoIsFound()
         Dim startup As Type = Reflection.Assembly.Load("Mixplay").GetType("Dalraria.Mixplay.Startup.Startup")
-        Dim name As String = "mix" & Guid.NewGuid().ToString("N").Substring(0, 8)
-        Dim program As String = IO.Path.Combine(UI.NewFolder(), name)
-        IO.File.Copy("/bin/sleep", program)
-        Process.Start("chmod", "+x " & program).WaitForExit()
+        Dim migrator As String = GetType(Dalraria.Mixplay.Migrator.Dialog).Assembly.Location
         Dim copies As New List(Of Process)
         Try
-            copies.Add(Process.Start(program, "30"))
-            Assert.False(CBool(UI.Call(startup, "CheckForDuplicateProcess", name)))
-            copies.Add(Process.Start(program, "30"))
-            Assert.True(CBool(UI.Call(startup, "CheckForDuplicateProcess", name)))
+            copies.Add(Process.Start("mono", migrator))
+            Threading.Thread.Sleep(500)
+            Assert.False(CBool(UI.Call(startup, "CheckForDuplicateProcess", "DalrariaMixplayMigrator")))
+            copies.Add(Process.Start("mono", migrator))
+            Threading.Thread.Sleep(500)
+            Assert.True(CBool(UI.Call(startup, "CheckForDuplicateProcess", "DalrariaMixplayMigrator")))
         Finally
             copies.ForEach(Sub(p) p.Kill())
         End Try
