@@ -179,6 +179,7 @@ Namespace WMPLib
 
         Public Sub appendItem(ByVal pIWMPMedia As IWMPMedia) Implements IWMPPlaylist.appendItem
             m_items.Add(pIWMPMedia)
+            If Player IsNot Nothing Then Player.OnItemAppended()
         End Sub
 
         Public Sub removeItem(ByVal pIWMPMedia As IWMPMedia) Implements IWMPPlaylist.removeItem
@@ -379,6 +380,11 @@ Namespace WMPLib
             ElseIf m_state = WMPPlayState.wmppsUndefined Then
                 ChangeState(WMPPlayState.wmppsReady)
             End If
+        End Sub
+
+        ' The first item put into an empty current playlist is opened, as the player does.
+        Friend Sub OnItemAppended()
+            If m_media Is Nothing Then Open(m_playlist.Item(0))
         End Sub
 
         Friend Sub OnPlaylistCleared()

@@ -35,10 +35,14 @@ Public Class PlayerTests
         UI.Run(Sub()
                    Dim window As Dalraria.Mixplay.MainForm = WindowWithSongAndPlaylist(30)
                    Dim page As SchedulerPage = Scheduler(window).SelectedPage
-                   Dim song As ListBoxItem = page.Songs.Items(0)
+                   Scheduler(window).Jingles.Add(New JingleItem(UI.Wave(UI.NewFolder(), "jingle", 1)))
+                   UI.Call(window, "FillJingleListBox", Scheduler(window).Jingles)
+                   Dim song As SongItem = CType(page.Songs.Items(0), SongItem)
+                   song.JingleIndex = 1
                    song.Selected = True
                    UI.Press(window, "mnuMediaPlay")
                    Assert.Equal(WMPPlayState.wmppsPlaying, Player(window, 1).playState)
+                   Assert.Equal("jingle", Player(window, 1).currentMedia.name)
                    Assert.True(song.InUse)
                    Assert.Equal(Color.DarkGreen, song.ForeColor)
                    UI.Press(window, "mnuMediaPlay")
