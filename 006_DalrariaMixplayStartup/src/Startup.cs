@@ -246,6 +246,9 @@ namespace Dalraria.Mixplay.Startup
                 InitializeComponent();
                 // The icon is the only way back into the application when no window is shown.
                 NotifyIcon.Visible = true;
+                // The main window's Closed handler ends the process with Environment.Exit, which
+                // skips the Dispose after Application.Run.
+                AppDomain.CurrentDomain.ProcessExit += delegate { NotifyIcon.Dispose(); };
                 // Start the timer if specified in the app.config
                 if (My.MySettingsProperty.Settings.AutoStart || My.MyProject.Application.CommandLineArgs.Contains("t"))
                     Timer.Start();
@@ -381,9 +384,15 @@ namespace Dalraria.Mixplay.Startup
                 // Under Mono another copy is named after the runtime; its command line names the
                 // program.
                 string commandLine = "/proc/" + plist[j].Id + "/cmdline";
-                if (plist[j].ProcessName.Equals(processName)
-                    || (plist[j].ProcessName.StartsWith("mono") && File.Exists(commandLine) && File.ReadAllText(commandLine).Contains(processName + ".exe")))
-                    i += 1;
+                // A process that ends during the scan is no copy of the program.
+                try
+                {
+                    if (plist[j].ProcessName.Equals(processName)
+                        || (plist[j].ProcessName.StartsWith("mono") && File.Exists(commandLine) && File.ReadAllText(commandLine).Contains(processName + ".exe")))
+                        i += 1;
+                }
+                catch (InvalidOperationException) { }
+                catch (IOException) { }
             }
             if (i > 1)
                 return true;

@@ -55,6 +55,16 @@ Public Class StartupTests
             copies.Add(Process.Start("mono", migrator))
             Threading.Thread.Sleep(500)
             Assert.True(CBool(UI.Call(startup, "CheckForDuplicateProcess", "DalrariaMixplayMigrator")))
+            ' Processes that end while the list is read are skipped.
+            Dim churn As New Threading.Thread(Sub()
+                                                  For i As Integer = 1 To 1000
+                                                      Process.Start("true").Dispose()
+                                                  Next
+                                              End Sub)
+            churn.Start()
+            While churn.IsAlive
+                Assert.True(CBool(UI.Call(startup, "CheckForDuplicateProcess", "DalrariaMixplayMigrator")))
+            End While
         Finally
             copies.ForEach(Sub(p) p.Kill())
         End Try
