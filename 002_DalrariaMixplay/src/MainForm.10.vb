@@ -197,7 +197,7 @@ Partial Public Class MainForm
             ' Only a ListView selected-items collection is accepted, which is what DoDragDrop is
             ' given in the ItemDrag handlers. Files or data from other programs leave Effect at
             ' None and cannot be dropped.
-            If e.Data.GetFormats(I).Equals("System.Windows.Forms.ListView+SelectedListViewItemCollection") Then
+            If e.Data.GetFormats()(I).Equals("System.Windows.Forms.ListView+SelectedListViewItemCollection") Then
                 e.Effect = DragDropEffects.Move
             End If
         Next
@@ -300,7 +300,7 @@ Partial Public Class MainForm
         Dim I As Integer
 
         For I = 0 To e.Data.GetFormats.Length - 1
-            If e.Data.GetFormats(I).Equals("System.Windows.Forms.ListView+SelectedListViewItemCollection") Then
+            If e.Data.GetFormats()(I).Equals("System.Windows.Forms.ListView+SelectedListViewItemCollection") Then
                 e.Effect = DragDropEffects.Move
             End If
         Next

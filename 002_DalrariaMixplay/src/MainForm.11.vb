@@ -21,7 +21,8 @@ Partial Public Class MainForm
 	End Sub
 
 	Private Sub SetJingleListItem()
-		' Assumes at least one song is selected on the current page.
+		' A click waiting in the queue can empty the selection while the song panel is refreshed.
+		If WeekScheduler.SelectedPage.Songs.SelectedItems.Count = 0 Then Exit Sub
 		Dim fileItem As posControls.SongItem = _
 		 CType(WeekScheduler.SelectedPage.Songs.SelectedItems(0), posControls.SongItem)
 		' List entry 0 is the "not used" placeholder, so JingleIndex k selects jingles(k - 1)

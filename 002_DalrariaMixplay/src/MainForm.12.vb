@@ -153,10 +153,10 @@ Partial Public Class MainForm
                         ПодготовитьПункт(song)
                     End If
                 Next
-            End If
 
-            If Me.WeekScheduler.SelectedPage.Songs.SelectedItems.Count = 1 Then
-                ShowFileInfoPanel(song)
+                If Me.WeekScheduler.SelectedPage.Songs.SelectedItems.Count = 1 Then
+                    ShowFileInfoPanel(song)
+                End If
             End If
         End With
     End Sub
@@ -299,6 +299,7 @@ Partial Public Class MainForm
                         ' The playlist is named after the file without its extension, so
                         ' "Morning.wpl" becomes "Morning".
                         playlist.Playlist = MP.newPlaylist(Path.GetFileNameWithoutExtension(.FileName), .FileName)
+                        playlist.SourceURL = .FileName
                         ПодготовитьПункт(playlist)
                     End If
 

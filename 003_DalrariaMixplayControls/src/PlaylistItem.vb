@@ -108,10 +108,13 @@ Public Class PlaylistItem
     End Set
   End Property 'EndTime
 
-  Public ReadOnly Property SourceURL() As String
+  Public Property SourceURL() As String
     Get
       SourceURL = m_sourceURL
     End Get
+    Set(ByVal Value As String)
+      m_sourceURL = Value
+    End Set
   End Property
 
 #End Region ' Properties

@@ -123,6 +123,8 @@ Namespace WMPLib
         Private m_items As New List(Of IWMPMedia)
         ' The player whose current playlist this is; clearing it stops that player.
         Friend Player As WindowsMediaPlayerClass
+        ' A media library playlist's file: the library keeps its item changes there.
+        Friend LibraryFile As String
 
         Public Sub New(ByVal name As String)
             m_name = name
@@ -179,17 +181,45 @@ Namespace WMPLib
 
         Public Sub appendItem(ByVal pIWMPMedia As IWMPMedia) Implements IWMPPlaylist.appendItem
             m_items.Add(pIWMPMedia)
+            SaveLibraryFile()
             If Player IsNot Nothing Then Player.OnItemAppended()
         End Sub
 
         Public Sub removeItem(ByVal pIWMPMedia As IWMPMedia) Implements IWMPPlaylist.removeItem
             m_items.Remove(pIWMPMedia)
+            SaveLibraryFile()
         End Sub
 
         Public Sub moveItem(ByVal lIndexOld As Integer, ByVal lIndexNew As Integer) Implements IWMPPlaylist.moveItem
             Dim media As IWMPMedia = m_items(lIndexOld)
             m_items.RemoveAt(lIndexOld)
             m_items.Insert(lIndexNew, media)
+            SaveLibraryFile()
+        End Sub
+
+        ' Writes the items back in the format the file was read in; .wpl keeps its head.
+        Private Sub SaveLibraryFile()
+            If LibraryFile Is Nothing Then Return
+            If Path.GetExtension(LibraryFile).ToLower() = ".wpl" Then
+                Dim xdoc As New Xml.XmlDocument()
+                xdoc.XmlResolver = Nothing
+                xdoc.Load(LibraryFile)
+                Dim seq As Xml.XmlNode = xdoc.SelectSingleNode("/smil/body/seq")
+                seq.RemoveAll()
+                For Each media As IWMPMedia In m_items
+                    Dim element As Xml.XmlElement = xdoc.CreateElement("media")
+                    element.SetAttribute("src", media.sourceURL)
+                    seq.AppendChild(element)
+                Next
+                xdoc.Save(LibraryFile)
+            Else
+                Dim lines As New List(Of String)
+                lines.Add("#EXTM3U")
+                For Each media As IWMPMedia In m_items
+                    lines.Add(media.sourceURL)
+                Next
+                File.WriteAllLines(LibraryFile, lines.ToArray(), Text.Encoding.Default)
+            End If
         End Sub
 
         Public Sub clear() Implements IWMPPlaylist.clear
@@ -242,7 +272,9 @@ Namespace WMPLib
                     Dim name As String = Path.GetFileNameWithoutExtension(f)
                     Dim ext As String = Path.GetExtension(f).ToLower()
                     If (ext = ".wpl" OrElse ext = ".m3u") AndAlso (bstrName Is Nothing OrElse name = bstrName) Then
-                        found.Add(New Playlist(name, f))
+                        Dim playlist As New Playlist(name, f)
+                        playlist.LibraryFile = f
+                        found.Add(playlist)
                     End If
                 Next
             End If

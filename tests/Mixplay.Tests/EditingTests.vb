@@ -94,11 +94,44 @@ Public Class EditingTests
                    Assert.Equal("c a b", Names(songs))
 
                    songs.ListViewItemSorter = Nothing
-                   songs.Items(0).Selected = True
-                   Dim target As Rectangle = songs.Items(2).Bounds
+                   songs.Items(2).Selected = True
+                   Dim target As Rectangle = songs.Items(0).Bounds
                    Dim point As Point = songs.PointToScreen(New Point(target.Left + 4, target.Top + 2))
-                   UI.Call(window, "WeekScheduler_SongDragDrop", scheduler, New DragEventArgs(Nothing, 0, point.X, point.Y, DragDropEffects.Move, DragDropEffects.Move))
-                   Assert.Equal("a b c", Names(songs))
+                   Dim data As New DataObject(songs.SelectedItems)
+                   For Each handler As String In New String() {"WeekScheduler_SongDragEnter", "WeekScheduler_PlaylistDragEnter"}
+                       Dim enter As New DragEventArgs(data, 0, point.X, point.Y, DragDropEffects.Move, DragDropEffects.None)
+                       UI.Call(window, handler, scheduler, enter)
+                       Assert.Equal(DragDropEffects.Move, enter.Effect)
+                   Next
+                   UI.Call(window, "WeekScheduler_SongDragDrop", scheduler, New DragEventArgs(data, 0, point.X, point.Y, DragDropEffects.Move, DragDropEffects.Move))
+                   Assert.Equal("b c a", Names(songs))
+                   window.Hide()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub CancelledRandomChoiceLeavesTheSongAsItWas()
+        UI.Run(Sub()
+                   Dim folder As String = Nothing
+                   Dim window As Dalraria.Mixplay.MainForm = WindowWithSongs(folder)
+                   Dim song As SongItem = CType(Scheduler(window).SelectedPage.Songs.Items(0), SongItem)
+                   song.Selected = True
+                   UI.Answer(UI.Dismiss)
+                   UI.Press(window, "mnuChangeItemRandom")
+                   Assert.False(song.IsRandom)
+                   window.Hide()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SongPanelRefreshAfterTheSelectionEmptied()
+        UI.Run(Sub()
+                   Dim folder As String = Nothing
+                   Dim window As Dalraria.Mixplay.MainForm = WindowWithSongs(folder)
+                   Dim songs As ListBox = Scheduler(window).SelectedPage.Songs
+                   songs.SelectedItems.Clear()
+                   UI.Call(window, "ShowFileInfoPanel", songs.Items(2))
+                   Assert.Equal("c", CType(UI.Member(window, "FileInfoPanel"), InfoPanel).Text)
                    window.Hide()
                End Sub)
     End Sub

@@ -74,6 +74,10 @@ Public Class PlaylistTests
                    UI.Press(window, "mnuFileChangePlaylistFile")
                    Assert.Equal(2, CType(list.Items(0), PlaylistItem).Playlist.count)
                    Assert.Equal("list", list.Items(0).Text)
+                   CType(UI.Member(window, "WeekScheduler"), WeekScheduler).SaveData()
+                   Dim loaded As New WeekScheduler()
+                   loaded.LoadData(UI.ScheduleFile, "")
+                   Assert.Equal(2, CType(loaded.SchedulerPages(Date.Today.DayOfWeek).Playlists.Items(0), PlaylistItem).Playlist.count)
                    window.Hide()
                End Sub)
     End Sub
