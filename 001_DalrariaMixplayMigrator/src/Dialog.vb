@@ -45,11 +45,11 @@ Public Class Dialog
 
             ' ToOADate renders in the current culture, so the decimal comma is replaced: 45000,5
             ' gives Mixplay_Export_45000_5.mmt.
-            ExportScheduleFile = String.Format("{0}\Mixplay_Export_{1}.mmt", Me.ExportFolderTextBox.Text, DateTime.Now.ToOADate.ToString).Replace(",", "_")
+            ExportScheduleFile = String.Format("{0}\Mixplay_Export_{1}.mmt", Me.ExportFolderTextBox.Text, DateTime.Now.ToOADate.ToString.Replace(",", "_"))
 
             xdoc.Save(ExportScheduleFile)
 
-            Me.DialogResult = System.Windows.Forms.DialogResult.None
+            Me.DialogResult = System.Windows.Forms.DialogResult.OK
             Me.Close()
 
         Catch ex As Exception ' в случае общей непредвиденной ошибки сообщяем пользователю и закрываем окно

@@ -42,7 +42,7 @@ Public Class AboutDialog
     Private Sub AboutDialog_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles MyBase.Paint
         ' At y = 160 the line falls between the licence label (ending at 152) and the warning text
         ' (from 176).
-        e.Graphics.DrawLine(New System.Drawing.Pen(System.Drawing.Color.White), 8, 160, Me.Width - 16, 160)
+        e.Graphics.DrawLine(System.Drawing.Pens.White, 8, 160, Me.Width - 16, 160)
     End Sub
 
     Private Sub HomePageLink_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles HomePageLink.LinkClicked

@@ -274,6 +274,8 @@ Partial Public Class MainForm
 
                 ' Новый пункт вставляется на новое место.
                 List.Items.Insert(SourceIndex, NewItem)
+                ' The jingle is looked up through the list, so it is set once the copy is in it.
+                NewItem.JingleIndex = SourceItem.JingleIndex
 
                 ' Удаление пункта из списка.
                 List.Items.Remove(SourceItem)
@@ -544,14 +546,15 @@ Partial Public Class MainForm
 
         Try
 
-            ' Чтение участка памяти.
-            Dim LogFile As StreamReader = File.OpenText(fileName)
-            ' The first line is parsed as a date and turned back into text in the current culture.
-            ' A missing file or an unreadable line gives "никогда".
-            LastDate = Date.Parse(LogFile.ReadLine)
+            ' Чтение участка памяти. Using closes the file also when the line does not parse.
+            Using LogFile As StreamReader = File.OpenText(fileName)
+                ' The first line is parsed as a date and turned back into text in the current culture.
+                ' A missing file or an unreadable line gives "никогда".
+                LastDate = Date.Parse(LogFile.ReadLine)
 
-            ' Закрытие потока.
-            LogFile.Close()
+                ' Закрытие потока.
+                LogFile.Close()
+            End Using
 
             Return LastDate
 
@@ -596,30 +599,34 @@ Partial Public Class MainForm
             ' Загрузка файла обновления с версией программы со страницы программы на сайте.
             _xml.Load(ConfigurationSettings.AppSettings("UpdateFile"))
 
-            ' Если файл с версией скачен, то
+            ' The window's labels are changed on its own thread; an exception there comes back
+            ' to the Catch below.
+            Me.Invoke(New MethodInvoker(Sub()
+                ' Если файл с версией скачен, то
 
-            ' Сравнение версий на компьютере и последней опубликованной.
-            If _xml.ChildNodes(1)("version").InnerText = Application.ProductVersion Then
+                ' Сравнение версий на компьютере и последней опубликованной.
+                If _xml.ChildNodes(1)("version").InnerText = Application.ProductVersion Then
 
-                ' Если версии одинаковые.
-                ResultUpdateLabel.Text = "У вас установлена последняя версия программы."
+                    ' Если версии одинаковые.
+                    ResultUpdateLabel.Text = "У вас установлена последняя версия программы."
 
-                ' Не показывать ссылку на страницу программы в Интернете, так как нового обновления нет.
-                UpdateLinkLabel.Visible = False
+                    ' Не показывать ссылку на страницу программы в Интернете, так как нового обновления нет.
+                    UpdateLinkLabel.Visible = False
 
-            Else
+                Else
 
-                ' Если версии различаются.
-                ResultUpdateLabel.Text = "На сайте поддержки имеется новая версия программы." & Chr(10) & Chr(13) & "Пройдите по ссылке, чтобы загрузить и установить обновление."
-                ' The second top-level node must be the root holding "version" and
-                ' "download_link". Versions are compared as exact strings, so any difference from
-                ' ProductVersion is reported as a new version.
-                UpdateLinkLabel.Text = _xml.ChildNodes(1)("download_link").InnerText
+                    ' Если версии различаются.
+                    ResultUpdateLabel.Text = "На сайте поддержки имеется новая версия программы." & Chr(10) & Chr(13) & "Пройдите по ссылке, чтобы загрузить и установить обновление."
+                    ' The second top-level node must be the root holding "version" and
+                    ' "download_link". Versions are compared as exact strings, so any difference from
+                    ' ProductVersion is reported as a new version.
+                    UpdateLinkLabel.Text = _xml.ChildNodes(1)("download_link").InnerText
 
-                ' Отображает ссылку на страницу программы в Интернете.
-                UpdateLinkLabel.Visible = True
+                    ' Отображает ссылку на страницу программы в Интернете.
+                    UpdateLinkLabel.Visible = True
 
-            End If
+                End If
+            End Sub))
 
             ' The log is written only after a successful check. After a failure, the label below
             ' still shows the previous date.
@@ -627,19 +634,23 @@ Partial Public Class MainForm
 
         Catch ex As Exception
 
-            ResultUpdateLabel.Text = "Не удалось проверить обновления для программы. Убедитесь, что есть связь с интернетом."
+            Me.Invoke(New MethodInvoker(Sub()
+                ResultUpdateLabel.Text = "Не удалось проверить обновления для программы. Убедитесь, что есть связь с интернетом."
 
-            ' Не показывать ссылку на страницу программы в Интернете, так как не удалось проверить наличие обновлений.
-            UpdateLinkLabel.Visible = False
+                ' Не показывать ссылку на страницу программы в Интернете, так как не удалось проверить наличие обновлений.
+                UpdateLinkLabel.Visible = False
+            End Sub))
 
         End Try
 
-        ' Обновление последней даты проверки.
-        LastUpdateLabel.Text = String.Format("Последняя проверка: {0}", ReadLog(ConfigurationSettings.AppSettings("UpdateLog")))
+        Me.Invoke(New MethodInvoker(Sub()
+            ' Обновление последней даты проверки.
+            LastUpdateLabel.Text = String.Format("Последняя проверка: {0}", ReadLog(ConfigurationSettings.AppSettings("UpdateLog")))
 
-        ' Reached on both success and failure, so the button disabled at the start of the check
-        ' always comes back.
-        btnUpdate.Enabled = True
+            ' Reached on both success and failure, so the button disabled at the start of the check
+            ' always comes back.
+            btnUpdate.Enabled = True
+        End Sub))
 
     End Sub
 

@@ -248,7 +248,8 @@ Partial Public Class MainForm
         Next
 
         For Each file As FileInfo In dInfo.GetFiles("*.mid")
-            list.Add(file.FullName, vbNullString, Nothing, Nothing)
+            ' Under Windows the pattern also matches ".midi", which the next loop adds.
+            If file.Extension.ToLower() = ".mid" Then list.Add(file.FullName, vbNullString, Nothing, Nothing)
         Next
 
         For Each file As FileInfo In dInfo.GetFiles("*.midi")

@@ -116,8 +116,8 @@ Partial Public Class MainForm
         Select Case e.newState
             Case 1
                 ' The song has stopped: release it and load the waiting song into player 1. This
-                ' only loads it and does not start playback.
-                m_PlayingSong.InUse = False
+                ' only loads it and does not start playback. A deleted song leaves no playing song.
+                If m_PlayingSong IsNot Nothing Then m_PlayingSong.InUse = False
                 НастроитьПараметрыПлеера(m_WaitingSong)
 
             Case 3
@@ -177,7 +177,7 @@ Partial Public Class MainForm
     Private Sub MediaPlayer2_PlayStateChange(ByVal sender As Object, ByVal e As AxWMPLib._WMPOCXEvents_PlayStateChangeEvent) Handles MediaPlayer2.PlayStateChange
         Select Case e.newState
             Case 1
-                m_PlayingPlaylist.InUse = False
+                If m_PlayingPlaylist IsNot Nothing Then m_PlayingPlaylist.InUse = False
                 НастроитьПараметрыПлеера(m_WaitingPlaylist)
 
             Case 3
@@ -384,6 +384,7 @@ Partial Public Class MainForm
             ' The info panel is refreshed from the current selection, which must not be empty.
             ShowPlaylistInfoPanel(WeekScheduler.SelectedPage.Playlists.SelectedItems(0))
         End If
+        fplaylistEditor.Dispose()
     End Sub
 
     Friend Sub UpdatePlaylist(ByVal wmPlaylist As PlaylistItem)

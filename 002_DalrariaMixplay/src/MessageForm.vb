@@ -11,6 +11,7 @@ Module MessageDialog
 
         ' CloseButton is both the OK button and the cancel button, so Escape closes the form too.
         result = messageForm.ShowDialog()
+        messageForm.Dispose()
         Return CType(result, DialogResult)
     End Function
 End Module

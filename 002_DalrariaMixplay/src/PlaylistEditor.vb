@@ -120,13 +120,13 @@ Public Class PlaylistEditor
                 ' SelectedItems is in index order, so if the first row is selected, nothing moves
                 ' at all.
                 If lindex = 0 Then Exit Sub
+                ' Row N of PlaylistView must stay media N of m_Playlist, so the playlist moves
+                ' first and a playlist that refuses the move leaves the row where it is.
+                m_Playlist.Playlist.moveItem(lindex, lindex - 1)
                 ' A ListViewItem can belong to only one list at a time, so it must leave the list
                 ' before it is inserted again.
                 lselItem.Remove()
                 PlaylistView.Items.Insert(lindex - 1, lselItem)
-                ' Row N of PlaylistView must stay media N of m_Playlist, so each list move is
-                ' repeated on the playlist.
-                m_Playlist.Playlist.moveItem(lindex, lindex - 1)
             Next
         Catch ex As Exception
         End Try
@@ -143,9 +143,9 @@ Public Class PlaylistEditor
                 lselItem = PlaylistView.SelectedItems(i)
                 lindex = lselItem.Index
                 If lindex = PlaylistView.Items.Count - 1 Then Exit Sub
+                m_Playlist.Playlist.moveItem(lindex, lindex + 1)
                 lselItem.Remove()
                 PlaylistView.Items.Insert(lindex + 1, lselItem)
-                m_Playlist.Playlist.moveItem(lindex, lindex + 1)
             Next
         Catch ex As Exception
         End Try

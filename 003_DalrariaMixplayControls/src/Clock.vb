@@ -42,8 +42,7 @@ Public Class Clock
         ' The hands are drawn on this Graphics, created once here, not on the one the Paint
         ' event supplies. It is released in Clock_Disposed.
         g_Clock = Me.CreateGraphics
-        ' Color and width are copied into the pen once, so later changes to Секундная.Цвет or
-        ' Ширина do not reach it. Длина is read on every draw.
+        ' Color and width are copied into the pen again on every draw, as Длина is read then.
         clk_Second = New Pen(m_secondArrow.Цвет, m_secondArrow.Ширина)
         clk_Minute = New Pen(Color.DarkSlateBlue, 2)
         clk_Hour = New Pen(Color.DarkSlateBlue, 3)
@@ -62,6 +61,8 @@ Public Class Clock
         nt = ((second * 6) * gradToRad) - (1.5707963267948966)
         x = (Math.Round(Math.Cos(nt) * m_secondArrow.Длина)) + m_centerX
         y = (Math.Round(Math.Sin(nt) * m_secondArrow.Длина)) + m_centerY
+        clk_Second.Color = m_secondArrow.Цвет
+        clk_Second.Width = m_secondArrow.Ширина
         g_Clock.DrawLine(clk_Second, m_centerX, m_centerY, x, y)
     End Sub
 
@@ -123,6 +124,10 @@ Public Class Clock
 
     Private Sub Clock_Disposed(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Disposed
         g_Clock.Dispose()
+        clk_Second.Dispose()
+        clk_Minute.Dispose()
+        clk_Hour.Dispose()
+        clk_Center.Dispose()
     End Sub
 
     <CategoryAttribute("Циферблат"), _

@@ -26,6 +26,7 @@ Public Class JingleItem
                 m_name = Value
             Else
                 m_media.name = Value
+                m_name = Value
             End If
         End Set
     End Property

@@ -138,6 +138,13 @@ Public Class SongItem
             Else
                 Me.InitializeComponents()
             End If
+
+            ' The jingle's duration is added to the new media's again.
+            If m_jingleIndex > 0 Then
+                Dim jingleIndex As Integer = m_jingleIndex
+                m_jingleIndex = 0
+                Me.JingleIndex = jingleIndex
+            End If
         End Set
     End Property
 
@@ -163,17 +170,17 @@ Public Class SongItem
             ' item to sit in a ListBox whose Parent is set.
             Dim checkedJingleItem As JingleItem
             With CType(Me.ListView, ListBox).Parent.WeekScheduler
-                checkedJingleItem = .Jingles.Item(m_jingleIndex - 1)
+                If m_jingleIndex > 0 Then checkedJingleItem = .Jingles.Item(m_jingleIndex - 1)
             End With
 
             If m_jingleIndex > 0 Then
                 Me.ImageIndex = 1
                 ' Song and jingle durations are summed before the same division used for the
-                ' song alone.
-                m_duration = (m_Media.duration + checkedJingleItem.Duration) / 86399.80646443352
+                ' song alone. A random item without media yet counts the jingle alone.
+                m_duration = (If(m_Media Is Nothing, 0, m_Media.duration) + checkedJingleItem.Duration) / 86399.80646443352
             Else
                 Me.ImageIndex = 0
-                m_duration = (m_Media.duration) / 86399.80646443352
+                m_duration = If(m_Media Is Nothing, 0, m_Media.duration) / 86399.80646443352
             End If
 
             m_durationString = Format(DateTime.FromOADate(m_duration), "mm:ss")

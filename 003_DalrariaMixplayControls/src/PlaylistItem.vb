@@ -133,21 +133,26 @@ Public Class PlaylistItem
 
   Protected Sub OnCalculateDuration()
 
-    Dim current As Int32 = m_Playlist.count
+    ' One pass at a time, each over the playlist it finds when it starts, so the pass that a new
+    ' playlist starts runs after any earlier one and sums the new playlist.
+    SyncLock Me
+      Dim playlist As IWMPPlaylist = m_Playlist
+      Dim current As Int32 = playlist.count
 
-    Dim l_duration As Double
+      Dim l_duration As Double
 
-    For i As Integer = 1 To current
-      ' Playlist items are indexed from zero, so item(i - 1) covers 0 to count - 1.
-      l_duration += m_Playlist.item(i - 1).duration
-      ' The running total is stored after every item, so Duration can show a partial sum while
-      ' the loop is still going. The value is a fraction of a day, as FromOADate expects.
-      m_duration = l_duration / 86399.80646443352
-      m_durationString = DateTime.FromOADate(l_duration / 86399.80646443352).ToLongTimeString
-    Next
+      For i As Integer = 1 To current
+        ' Playlist items are indexed from zero, so item(i - 1) covers 0 to count - 1.
+        l_duration += playlist.item(i - 1).duration
+        ' The running total is stored after every item, so Duration can show a partial sum while
+        ' the loop is still going. The value is a fraction of a day, as FromOADate expects.
+        m_duration = l_duration / 86399.80646443352
+        m_durationString = DateTime.FromOADate(l_duration / 86399.80646443352).ToLongTimeString
+      Next
+    End SyncLock
 
     ' This runs on the background thread, and the owning control must be a ListBox or the cast
-    ' throws. The owner is notified even when the playlist is empty.
+    ' throws. The owner, once the item is in a list, is notified even when the playlist is empty.
     If ListView IsNot Nothing Then CType(ListView, ListBox).OnEndCalculateDuration(Me)
 
   End Sub

@@ -363,8 +363,13 @@ namespace Dalraria.Mixplay.Startup
                 s = Path.Combine(My.MyProject.Application.Info.DirectoryPath, "Tips.xml");
                 node.Attributes["value"].Value = s;
             }
-            // The file is written back even when the value was already usable.
-            xmlDoc.Save(configFile);
+            // The file is written back even when the value was already usable. Without write
+            // rights to the program's folder the stored value stays as it is.
+            try
+            {
+                xmlDoc.Save(configFile);
+            }
+            catch (UnauthorizedAccessException) { }
         }
 
         // Returns True if another copy of the application is already running

@@ -94,6 +94,9 @@ Public Class EditingTests
                    Assert.Equal("c a b", Names(songs))
 
                    songs.ListViewItemSorter = Nothing
+                   scheduler.Jingles.Add(New JingleItem(UI.Wave(folder, "jingle", 1)))
+                   UI.Call(window, "FillJingleListBox", scheduler.Jingles)
+                   CType(songs.Items(2), SongItem).JingleIndex = 1
                    songs.Items(2).Selected = True
                    Dim target As Rectangle = songs.Items(0).Bounds
                    Dim point As Point = songs.PointToScreen(New Point(target.Left + 4, target.Top + 2))
@@ -105,6 +108,7 @@ Public Class EditingTests
                    Next
                    UI.Call(window, "WeekScheduler_SongDragDrop", scheduler, New DragEventArgs(data, 0, point.X, point.Y, DragDropEffects.Move, DragDropEffects.Move))
                    Assert.Equal("b c a", Names(songs))
+                   Assert.Equal(1, CType(songs.Items(0), SongItem).JingleIndex)
                    window.Hide()
                End Sub)
     End Sub
@@ -190,6 +194,16 @@ Public Class EditingTests
                    jingleList.SelectedIndex = 2
                    Assert.Equal(2, song.JingleIndex)
                    Assert.Equal(4 / 86399.80646443352, song.Duration, 6)
+                   ' Another file keeps the song's jingle in its duration.
+                   UI.Answer(UI.Choose(folder, "c.wav"))
+                   UI.Press(window, "mnuChangeItemFile")
+                   Assert.Equal(3 / 86399.80646443352, song.Duration, 6)
+                   scheduler.Jingles(0).Name = "intro"
+                   Assert.Equal("intro", scheduler.Jingles(0).Name)
+                   ' A random song waiting for its file takes a jingle too.
+                   Dim waiting As SongItem = CType(scheduler.SelectedPage.Songs.Items.Add(New SongItem()), SongItem)
+                   waiting.JingleIndex = 1
+                   Assert.Equal(1 / 86399.80646443352, waiting.Duration, 6)
 
                    Dim listen As PictureBox = CType(UI.Member(window, "JingleListenButton"), PictureBox)
                    Assert.True(listen.Enabled)
@@ -198,6 +212,18 @@ Public Class EditingTests
                    Assert.False(listen.Enabled)
                    UI.Pump(1500)
                    Assert.True(listen.Enabled)
+
+                   ' With every jingle removed the song plays without one.
+                   UI.Answer(Sub(f)
+                                 For Each row As ListViewItem In UI.Find(Of ListView)(f).Items
+                                     row.Selected = True
+                                 Next
+                                 UI.Press(f, "btnRemove")
+                                 UI.Press(f, "btnCancel")
+                             End Sub, UI.Dismiss)
+                   UI.Call(window, "EditJingle")
+                   Assert.Equal(0, song.JingleIndex)
+                   Assert.Equal(2 / 86399.80646443352, song.Duration, 6)
                    window.Hide()
                End Sub)
     End Sub

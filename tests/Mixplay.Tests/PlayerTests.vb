@@ -59,8 +59,23 @@ Public Class PlayerTests
                    Assert.True(playlist.InUse)
                    Assert.True(Player(window, 2).Visible)
                    Assert.False(Player(window, 1).Visible)
+                   ' Shuffle, changed while the playlist plays, reaches its player.
+                   UI.Call(window, "ShuffleRadioButton_CheckedChanged", New CheckBox With {.Checked = True}, EventArgs.Empty)
+                   Assert.True(Player(window, 2).settings.getMode("shuffle"))
                    UI.Press(window, "mnuPlaylistStop")
                    Assert.False(playlist.InUse)
+
+                   ' A player may report stopped after its item was deleted while playing.
+                   UI.Call(window, "OnPlaylistItemActivate", Scheduler(window), EventArgs.Empty)
+                   UI.Press(window, "mnuDeletePlaylist")
+                   Assert.Equal(0, page.Playlists.Items.Count)
+                   UI.Call(window, "MediaPlayer2_PlayStateChange", Player(window, 2), New _WMPOCXEvents_PlayStateChangeEvent(1))
+                   page.Songs.Focus()
+                   song.Selected = True
+                   UI.Press(window, "mnuMediaPlay")
+                   UI.Press(window, "mnuMediaDelete")
+                   Assert.Equal(0, page.Songs.Items.Count)
+                   UI.Call(window, "MediaPlayer1_PlayStateChange", Player(window, 1), New _WMPOCXEvents_PlayStateChangeEvent(1))
                    window.Hide()
                End Sub)
     End Sub
@@ -159,6 +174,10 @@ Public Class PlayerTests
                    Assert.Equal(49, Player(window, 2).settings.volume)
                    UI.Pump(600)
                    Assert.InRange(Player(window, 2).settings.volume, 40, 47)
+                   fadeout.Stop()
+                   Player(window, 2).settings.volume = 0
+                   Assert.True(fades(5, 5))
+                   Assert.Equal(5000, fadeout.Interval)
                    fadeout.Stop()
                    window.Hide()
                End Sub)

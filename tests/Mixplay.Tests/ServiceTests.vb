@@ -60,6 +60,21 @@ Public Class ServiceTests
                    Assert.StartsWith("Не удалось проверить обновления", unreachable(0))
                    Assert.StartsWith("False", unreachable(1))
                    Assert.Equal(newer(2), unreachable(2))
+
+                   ' The button checks on a thread of its own and shows the result in the window.
+                   IO.File.WriteAllText(System.Configuration.ConfigurationSettings.AppSettings("UpdateFile"), "<?xml version='1.0'?><update><version>9.9.9</version><download_link>http://vendor-site.example/get</download_link></update>")
+                   Control.CheckForIllegalCrossThreadCalls = True
+                   Try
+                       UI.Press(window, "btnUpdate")
+                       Dim button As Button = CType(UI.Member(window, "btnUpdate"), Button)
+                       Dim until As Date = Now.AddSeconds(5)
+                       While Not button.Enabled AndAlso Now < until
+                           UI.Pump(50)
+                       End While
+                   Finally
+                       Control.CheckForIllegalCrossThreadCalls = False
+                   End Try
+                   Assert.StartsWith("На сайте поддержки имеется новая версия", CType(UI.Member(window, "ResultUpdateLabel"), Label).Text)
                    window.Hide()
                End Sub)
     End Sub

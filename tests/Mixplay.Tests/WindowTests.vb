@@ -35,4 +35,19 @@ Public Class WindowTests
                    End Try
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub ClockDrawsTheSecondHandAsSet()
+        UI.Run(Sub()
+                   Dim window As Dalraria.Mixplay.MainForm = UI.OpenMainWindow()
+                   Dim clock As Dalraria.Mixplay.Controls.Clock = CType(UI.Member(window, "Clock"), Dalraria.Mixplay.Controls.Clock)
+                   clock.Секундная.Цвет = Color.Red
+                   clock.Секундная.Ширина = 3
+                   UI.Call(clock, "Clock_Paint", clock, Nothing)
+                   Dim hand As Pen = CType(UI.Member(clock, "clk_Second"), Pen)
+                   Assert.Equal(Color.Red, hand.Color)
+                   Assert.Equal(3.0F, hand.Width)
+                   window.Hide()
+               End Sub)
+    End Sub
 End Class
