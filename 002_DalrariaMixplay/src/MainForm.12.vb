@@ -185,7 +185,8 @@ Partial Public Class MainForm
 
                     newItem.SetRandom(dialog.RandomFolder)
                     newItem.Media = GetRandomMedia(dialog.RandomFolder)
-                    list.Items.Add(newItem)
+                    ' A folder without audio files gives no media, and no item is added.
+                    If newItem.Media IsNot Nothing Then list.Items.Add(newItem)
 
                     Me.AddFileProgress.Value += 1
                     Application.DoEvents()

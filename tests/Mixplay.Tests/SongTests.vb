@@ -46,6 +46,12 @@ Public Class SongTests
                    Assert.True(random.IsRandom)
                    Assert.Equal(folder, random.RandomFolder)
                    Assert.Equal("<Случайный выбор>", random.Text)
+                   UI.Answer(Sub(f)
+                                 f.Controls.OfType(Of TextBox)().First().Text = UI.NewFolder()
+                                 f.AcceptButton.PerformClick()
+                             End Sub)
+                   UI.Press(window, "mnuFileAddRandom")
+                   Assert.Equal(2, list.Items.Count)
 
                    UI.Answer(UI.Choose(folder, "b.wav"))
                    UI.Press(window, "mnuFileAdd")
