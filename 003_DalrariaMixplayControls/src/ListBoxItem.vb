@@ -141,9 +141,9 @@ Public Class SongItem
 
             ' The jingle's duration is added to the new media's again.
             If m_jingleIndex > 0 Then
-                Dim jingleIndex As Integer = m_jingleIndex
+                Dim index As Integer = m_jingleIndex
                 m_jingleIndex = 0
-                Me.JingleIndex = jingleIndex
+                Me.JingleIndex = index
             End If
         End Set
     End Property
