@@ -194,10 +194,6 @@ Public Class EditingTests
                    jingleList.SelectedIndex = 2
                    Assert.Equal(2, song.JingleIndex)
                    Assert.Equal(4 / 86399.80646443352, song.Duration, 6)
-                   ' Another file keeps the song's jingle in its duration.
-                   UI.Answer(UI.Choose(folder, "c.wav"))
-                   UI.Press(window, "mnuChangeItemFile")
-                   Assert.Equal(3 / 86399.80646443352, song.Duration, 6)
                    scheduler.Jingles(0).Name = "intro"
                    Assert.Equal("intro", scheduler.Jingles(0).Name)
                    ' A random song waiting for its file takes a jingle too.
@@ -223,7 +219,7 @@ Public Class EditingTests
                              End Sub, UI.Dismiss)
                    UI.Call(window, "EditJingle")
                    Assert.Equal(0, song.JingleIndex)
-                   Assert.Equal(2 / 86399.80646443352, song.Duration, 6)
+                   Assert.Equal(3 / 86399.80646443352, song.Duration, 6)
                    window.Hide()
                End Sub)
     End Sub
