@@ -3,7 +3,6 @@ using System.Diagnostics;
 using System.IO;
 using System.Runtime.CompilerServices;
 using System.Windows.Forms;
-using MainWindow = Dalraria.Mixplay.MainForm;
 
 namespace Dalraria.Mixplay.Startup
 {
@@ -15,7 +14,7 @@ namespace Dalraria.Mixplay.Startup
     {
         #region Global Variables
 
-        private static MainWindow MainWindow;
+        private static MainForm MainWindow;
         private static Dalraria.Mixplay.Controls.Timer _Timer;
 
         static Startup()
@@ -37,22 +36,18 @@ namespace Dalraria.Mixplay.Startup
             {
                 // Handlers built from the same static methods compare equal, so the -= below
                 // detaches the ones added when the previous timer was assigned.
-                Dalraria.Mixplay.Controls.Timer.StartedEventHandler startedEventHandler = new Dalraria.Mixplay.Controls.Timer.StartedEventHandler(Timer_Started);
-                Dalraria.Mixplay.Controls.Timer.StopedEventHandler stopedEventHandler = new Dalraria.Mixplay.Controls.Timer.StopedEventHandler(Timer_Stoped);
-                Dalraria.Mixplay.Controls.Timer timer = _Timer;
-                if (timer != null)
+                if (_Timer != null)
                 {
-                    timer.Started -= startedEventHandler;
-                    timer.Stoped -= stopedEventHandler;
+                    _Timer.Started -= Timer_Started;
+                    _Timer.Stoped -= Timer_Stoped;
                 }
                 // Events move from the old timer to the new one, so only the current timer drives
                 // the tray icon.
                 _Timer = value;
-                timer = _Timer;
-                if (timer != null)
+                if (_Timer != null)
                 {
-                    timer.Started += startedEventHandler;
-                    timer.Stoped += stopedEventHandler;
+                    _Timer.Started += Timer_Started;
+                    _Timer.Stoped += Timer_Stoped;
                 }
             }
         }
@@ -70,17 +65,14 @@ namespace Dalraria.Mixplay.Startup
             [MethodImpl(MethodImplOptions.Synchronized)]
             set
             {
-                EventHandler PopupEventHandler = new EventHandler(NotifyMenu_Popup);
-                ContextMenu menu = _NotifyMenu;
-                if (menu != null)
+                if (_NotifyMenu != null)
                 {
-                    menu.Popup -= PopupEventHandler;
+                    _NotifyMenu.Popup -= NotifyMenu_Popup;
                 }
                 _NotifyMenu = value;
-                menu = _NotifyMenu;
-                if (menu != null)
+                if (_NotifyMenu != null)
                 {
-                    menu.Popup += PopupEventHandler;
+                    _NotifyMenu.Popup += NotifyMenu_Popup;
                 }
             }
         }
@@ -100,16 +92,14 @@ namespace Dalraria.Mixplay.Startup
                 {
                     TimerStart();
                 };
-                MenuItem menuItem = _TimerStartMenuItem;
-                if (menuItem != null)
+                if (_TimerStartMenuItem != null)
                 {
-                    menuItem.Click -= clickEventHandler;
+                    _TimerStartMenuItem.Click -= clickEventHandler;
                 }
                 _TimerStartMenuItem = value;
-                menuItem = _TimerStartMenuItem;
-                if (menuItem != null)
+                if (_TimerStartMenuItem != null)
                 {
-                    menuItem.Click += clickEventHandler;
+                    _TimerStartMenuItem.Click += clickEventHandler;
                 }
             }
         }
@@ -129,16 +119,14 @@ namespace Dalraria.Mixplay.Startup
                 {
                     TimerStop();
                 };
-                MenuItem menuItem = _TimerStopMenuItem;
-                if (menuItem != null)
+                if (_TimerStopMenuItem != null)
                 {
-                    menuItem.Click -= clickEventHandler;
+                    _TimerStopMenuItem.Click -= clickEventHandler;
                 }
                 _TimerStopMenuItem = value;
-                menuItem = _TimerStopMenuItem;
-                if (menuItem != null)
+                if (_TimerStopMenuItem != null)
                 {
-                    menuItem.Click += clickEventHandler;
+                    _TimerStopMenuItem.Click += clickEventHandler;
                 }
             }
         }
@@ -157,16 +145,14 @@ namespace Dalraria.Mixplay.Startup
                 {
                     ShowMainForm();
                 };
-                MenuItem menuItem = _ShowWindowMenuItem;
-                if (menuItem != null)
+                if (_ShowWindowMenuItem != null)
                 {
-                    menuItem.Click -= clickEventHandler;
+                    _ShowWindowMenuItem.Click -= clickEventHandler;
                 }
                 _ShowWindowMenuItem = value;
-                menuItem = _ShowWindowMenuItem;
-                if (menuItem != null)
+                if (_ShowWindowMenuItem != null)
                 {
-                    menuItem.Click += clickEventHandler;
+                    _ShowWindowMenuItem.Click += clickEventHandler;
                 }
             }
         }
@@ -186,16 +172,14 @@ namespace Dalraria.Mixplay.Startup
                 {
                     ExitMenuItem_Click();
                 };
-                MenuItem menuItem = _ExitMenuItem;
-                if (menuItem != null)
+                if (_ExitMenuItem != null)
                 {
-                    menuItem.Click -= clickEventHandler;
+                    _ExitMenuItem.Click -= clickEventHandler;
                 }
                 _ExitMenuItem = value;
-                menuItem = _ExitMenuItem;
-                if (menuItem != null)
+                if (_ExitMenuItem != null)
                 {
-                    menuItem.Click += clickEventHandler;
+                    _ExitMenuItem.Click += clickEventHandler;
                 }
             }
         }
@@ -215,16 +199,14 @@ namespace Dalraria.Mixplay.Startup
                 {
                     ShowMainForm();
                 };
-                NotifyIcon icon = _NotifyIcon;
-                if (icon != null)
+                if (_NotifyIcon != null)
                 {
-                    icon.DoubleClick -= doubleClickEventHandler;
+                    _NotifyIcon.DoubleClick -= doubleClickEventHandler;
                 }
                 _NotifyIcon = value;
-                icon = _NotifyIcon;
-                if (icon != null)
+                if (_NotifyIcon != null)
                 {
-                    icon.DoubleClick += doubleClickEventHandler;
+                    _NotifyIcon.DoubleClick += doubleClickEventHandler;
                 }
             }
         }
@@ -270,7 +252,7 @@ namespace Dalraria.Mixplay.Startup
         /// </summary>
         private static void InitializeComponent()
         {
-            MainWindow = new MainWindow();
+            MainWindow = new MainForm();
             Timer = MainWindow.Timer;
 
             NotifyMenu = new ContextMenu();
