@@ -10,8 +10,7 @@ Public Class Dialog
     Private Sub BrowseExportButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BrowseExportButton.Click
         Dim browseResult As DialogResult = ExportFolderBrowserDialog.ShowDialog
         If (browseResult = System.Windows.Forms.DialogResult.OK) Then
-            Dim SourceFolder As String = ExportFolderBrowserDialog.SelectedPath
-            Me.ExportFolderTextBox.Text = SourceFolder
+            Me.ExportFolderTextBox.Text = ExportFolderBrowserDialog.SelectedPath
         End If
     End Sub
 
@@ -104,8 +103,7 @@ Public Class Dialog
     Private Sub BrowseImportButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BrowseImportButton.Click
         Dim browseResult As DialogResult = OpenImportFileDialog.ShowDialog
         If (browseResult = System.Windows.Forms.DialogResult.OK) Then
-            Dim ImportFile As String = OpenImportFileDialog.FileName
-            Me.ImportFileTextBox.Text = ImportFile
+            Me.ImportFileTextBox.Text = OpenImportFileDialog.FileName
         End If
     End Sub
     Private Sub LinkLabel1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
