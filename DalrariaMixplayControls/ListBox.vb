@@ -91,7 +91,7 @@ Public Class ListBox
     ''' Событие окончания подсчета продолжительности объекта.
     '''</summary>
     Friend Sub OnEndCalculateDuration(ByVal sender As ListBoxItem)
-        RaiseEvent EndCalculateDuration(Me, New EndCalculateDurationEventArgs(CType(sender, PlaylistItem)))
+        RaiseEvent EndCalculateDuration(Me, New EndCalculateDurationEventArgs(sender))
     End Sub
 
     Friend Sub OnJingleIndexChanged()
@@ -324,9 +324,9 @@ Public Class ValidatingBeginTimeEventArgs
     Private m_iterationCount As Integer
     Private m_currentIteration As Integer
 
-    Public Sub New(ByVal ic As Integer, ByVal ci As Integer)
-        m_iterationCount = ic
-        m_currentIteration = ci
+    Public Sub New(ByVal iterationCount As Integer, ByVal currentIteration As Integer)
+        m_iterationCount = iterationCount
+        m_currentIteration = currentIteration
     End Sub
 
     Public ReadOnly Property IterationCount() As Integer

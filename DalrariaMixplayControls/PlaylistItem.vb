@@ -18,7 +18,7 @@ Public Class PlaylistItem
   Public Sub New(ByVal iPlaylist As IWMPPlaylist)
 
     m_Playlist = iPlaylist
-    Ititialize()
+    Initialize()
 
   End Sub 'New
 
@@ -27,7 +27,7 @@ Public Class PlaylistItem
     ' The playlist is named after the file name without its extension, so "Morning.wpl" gives
     ' "Morning".
     m_Playlist = Player.newPlaylist(System.IO.Path.GetFileNameWithoutExtension(bstrURL), bstrURL)
-    Ititialize()
+    Initialize()
     m_sourceURL = bstrURL
 
   End Sub 'New
@@ -39,7 +39,7 @@ Public Class PlaylistItem
   Private m_duration As Double = 0
   Private m_durationString As String
 
-  Private Sub Ititialize()
+  Private Sub Initialize()
 
     ' Until the background pass finishes, DurationString shows "00:00", since the duration is
     ' still 0.
@@ -57,7 +57,7 @@ Public Class PlaylistItem
     SubItems(1).Text() = "0:00:00"
     SubItems(2).Text() = "23:59:59"
 
-  End Sub 'Ititialize
+  End Sub 'Initialize
 
 
 #End Region ' Utilites

@@ -141,18 +141,18 @@ Public Class WeekScheduler
             db.XmlResolver = Nothing
             db.Load( pathFile )
         End If
-        Dim journey As System.Xml.XmlNode, journeys As System.Xml.XmlNodeList
+        Dim playlistXml As System.Xml.XmlNode, nodes As System.Xml.XmlNodeList
         Dim items As System.Xml.XmlNodeList
         Dim item As System.Xml.XmlNode
         Dim dw As System.DayOfWeek, _
-            songIndex As Integer
+            jingleIndex As Integer
         Dim jingleXml As System.Xml.XmlNode
 
         ' Jingles are loaded before media items because the jingle index check below compares
         ' against their count.
         Try
-            journeys = db.JinglesNode.ChildNodes
-            For Each jingleXml In journeys
+            nodes = db.JinglesNode.ChildNodes
+            For Each jingleXml In nodes
                 m_jingles.Add( New JingleItem( jingleXml.Attributes.GetNamedItem( "path" ).Value ) )
             Next
         Catch ex As NullReferenceException
@@ -178,12 +178,12 @@ Public Class WeekScheduler
                     song.Text = .GetNamedItem( "name" ).Value
                     song.BeginTime = DateTime.Parse( .GetNamedItem( "begintime" ).Value )
                     song.Volume = CType( .GetNamedItem( "volume" ).Value, Integer )
-                    songIndex = CType( .GetNamedItem( "jingleindex" ).Value, Integer )
+                    jingleIndex = CType( .GetNamedItem( "jingleindex" ).Value, Integer )
                     ' A stored index above the jingle count is not assigned, and a negative
                     ' one becomes 0. With 3 jingles, 5 is skipped and -1 becomes 0.
-                    If songIndex <= m_jingles.Count Then
-                        If songIndex < 0 Then songIndex = 0
-                        song.JingleIndex = songIndex
+                    If jingleIndex <= m_jingles.Count Then
+                        If jingleIndex < 0 Then jingleIndex = 0
+                        song.JingleIndex = jingleIndex
                     End If
                     ' The random attributes have their own Try, so if they are missing or bad
                     ' the song is still kept.
@@ -200,13 +200,13 @@ Public Class WeekScheduler
         Next
 
         ' PLAYLISTS
-        journeys = db.PlaylistsNode.ChildNodes
-        For Each journey In journeys
+        nodes = db.PlaylistsNode.ChildNodes
+        For Each playlistXml In nodes
             Dim playlist As PlaylistItem
             Dim wmp As WindowsMediaPlayerClass
             Dim wmpItem As IWMPPlaylist
             Try
-                With journey.Attributes
+                With playlistXml.Attributes
                     dw = CType( .GetNamedItem( "day" ).Value, DayOfWeek )
                     Dim sourcePath As String = .GetNamedItem( "path" ).Value
                     Dim title As String = .GetNamedItem( "name" ).Value
@@ -258,8 +258,8 @@ Public Class WeekScheduler
         Do
             page = SchedulerPages( pageIndex )
             For Each mediaitem In page.Songs.Items
-                Dim mediaPath As System.Xml.XmlNode = db.CreateElement( "MEDIAITEM" )
-                With mediaPath.Attributes
+                Dim mediaXml As System.Xml.XmlNode = db.CreateElement( "MEDIAITEM" )
+                With mediaXml.Attributes
                     .Append( db.CreateAttribute( "name" ) )
                     .GetNamedItem( "name" ).Value = mediaitem.Text
                     .Append( db.CreateAttribute( "path" ) )
@@ -287,13 +287,13 @@ Public Class WeekScheduler
                     .Append( db.CreateAttribute( "randomfolder" ) )
                     .GetNamedItem( "randomfolder" ).Value = mediaitem.RandomFolder
                 End With
-                db.MediaitemsNode.AppendChild( mediaPath )
+                db.MediaitemsNode.AppendChild( mediaXml )
             Next
 
             ' PLAYLISTS
             For Each playlistEntry In page.Playlists.Items
-                Dim playlistPath As System.Xml.XmlNode = db.CreateElement( "PLAYLIST" )
-                With playlistPath.Attributes
+                Dim playlistXml As System.Xml.XmlNode = db.CreateElement( "PLAYLIST" )
+                With playlistXml.Attributes
                     .Append( db.CreateAttribute( "name" ) )
                     .GetNamedItem( "name" ).Value = playlistEntry.Playlist.name
                     .Append( db.CreateAttribute( "title" ) )
@@ -319,19 +319,19 @@ Public Class WeekScheduler
                     .Append( db.CreateAttribute( "day" ) )
                     .GetNamedItem( "day" ).Value = CInt( page.Day )
                 End With
-                db.PlaylistsNode.AppendChild( playlistPath )
+                db.PlaylistsNode.AppendChild( playlistXml )
             Next
             pageIndex += 1
         Loop While pageIndex <= 6
 
         ' JINGLES
         For Each jingleEntry In m_jingles
-            Dim jinglePath As System.Xml.XmlNode = db.CreateElement( "JINGLEITEM" )
-            With jinglePath
+            Dim jingleXml As System.Xml.XmlNode = db.CreateElement( "JINGLEITEM" )
+            With jingleXml
                 .Attributes.Append( db.CreateAttribute( "path" ) )
                 .Attributes.GetNamedItem( "path" ).Value = jingleEntry.Path
             End With
-            db.JinglesNode.AppendChild( jinglePath )
+            db.JinglesNode.AppendChild( jingleXml )
         Next
         ' m_fileName is set only by LoadData, so LoadData must run before this.
         db.Save( m_fileName )
@@ -367,14 +367,14 @@ Public Class WeekScheduler
     ''' far.
     ''' </summary>
     Private Function LoadOldJingle( ByVal jingleFile As String ) As Boolean
-        Dim journey As Integer
+        Dim i As Integer
         Dim list As IWMPPlaylist
         Dim player As New WindowsMediaPlayerClass
         Try
             list = player.newPlaylist( System.IO.Path.GetFileNameWithoutExtension( jingleFile ), jingleFile )
 
-            For journey = 0 To list.count - 1
-                m_jingles.Add( New JingleItem( list.Item( journey ).sourceURL ) )
+            For i = 0 To list.count - 1
+                m_jingles.Add( New JingleItem( list.Item( i ).sourceURL ) )
             Next
             Return True
         Catch
