@@ -12,6 +12,10 @@ Imports Dalraria.Mixplay.Controls.Forms
 Imports Dalraria.Mixplay.Mpa
 Imports VB = Microsoft.VisualBasic
 Imports System.Data.SqlClient
+Imports System.Security.Cryptography
+Imports System.IO.File
+Imports AxWMPLib
+Imports SortRoutines
 Partial Public Class MainForm
     Inherits System.Windows.Forms.Form
 #Region " Windows Form Designer generated code "
