@@ -4,14 +4,14 @@ Imports System.IO
 Imports WMPLib
 Imports AxWMPLib
 Imports Microsoft.Win32
-Imports posControls = Dalraria.Mixplay.Controls
+Imports Dalraria.Mixplay.Controls
 
 Partial Public Class MainForm
 	Inherits System.Windows.Forms.Form
 
 #Region " ФИЛЬТРАЦИЯ ПОЗЫВНЫХ"
 
-	Private Sub FillJingleListBox(ByVal jingles As posControls.WeekScheduler.JingleItemCollection)
+	Private Sub FillJingleListBox(ByVal jingles As Controls.WeekScheduler.JingleItemCollection)
 		FileJingleList.Items.Clear()
 		' Keeps list position equal to JingleIndex; see SetJingleListItem.
 		FileJingleList.Items.Add("(не используется)")
@@ -23,8 +23,8 @@ Partial Public Class MainForm
 	Private Sub SetJingleListItem()
 		' A click waiting in the queue can empty the selection while the song panel is refreshed.
 		If WeekScheduler.SelectedPage.Songs.SelectedItems.Count = 0 Then Exit Sub
-		Dim fileItem As posControls.SongItem = _
-		 CType(WeekScheduler.SelectedPage.Songs.SelectedItems(0), posControls.SongItem)
+		Dim fileItem As Controls.SongItem = _
+		 CType(WeekScheduler.SelectedPage.Songs.SelectedItems(0), Controls.SongItem)
 		' List entry 0 is the "not used" placeholder, so JingleIndex k selects jingles(k - 1)
 		' and the valid range is 0 to Count. With 3 jingles, indexes 0 to 3 are kept and 5
 		' becomes 0.
@@ -59,7 +59,7 @@ Partial Public Class MainForm
 	''' </summary>
 	Private Sub ВыделитьВсе(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSelall.Click
 		WeekScheduler.ActiveListBox.Focus()
-		Dim item As posControls.ListBoxItem
+		Dim item As Controls.ListBoxItem
 		For Each item In WeekScheduler.ActiveListBox.Items
 			item.Selected = True
 		Next
@@ -71,8 +71,8 @@ Partial Public Class MainForm
 
 	Private Sub МенюОткрытьПлейлистИзФайла(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuAddFromFile.Click, mnuFileOpenPlaylistFromDisk.Click
 		' Several playlist files can be chosen and are loaded in one call.
-		Dim dnlg As New OpenFileDialog
-		With dnlg
+		Dim openDialog As New OpenFileDialog
+		With openDialog
 			.Multiselect = True
 			.Title = "Открыть файл"
 			.Filter = "Список воспроизведения (*.wpl;*.m3u)|*.wpl;*.m3u"
@@ -98,7 +98,7 @@ Partial Public Class MainForm
 		Dim xml As New Xml.XmlDocument
 		Select Case WeekScheduler.ActiveListBox.Name
 			Case "SongListView"
-				Dim songItem As posControls.SongItem
+				Dim songItem As Controls.SongItem
 				' The version written here is compared by CheckClipboard, so data copied from
 				' another build is refused.
 				xml.LoadXml("<MEDIAITEMS version='" & Application.ProductVersion & "' />")
@@ -131,7 +131,7 @@ Partial Public Class MainForm
 					xml("MEDIAITEMS").AppendChild(songNode)
 				Next
 			Case "PlaylistListView"
-				Dim playlistItem As posControls.PlaylistItem
+				Dim playlistItem As Controls.PlaylistItem
 				xml.LoadXml("<PLAYLISTS version='" & Application.ProductVersion & "' />")
 				For Each playlistItem In WeekScheduler.SelectedPage.Playlists.SelectedItems
 					Dim playlistNode As Xml.XmlNode = xml.CreateElement("PLAYLIST")
@@ -222,7 +222,7 @@ Partial Public Class MainForm
 	''' they differ, xml("MEDIAITEMS") or xml("PLAYLISTS") is Nothing and the exception is
 	''' thrown outside the per-node Try. CheckClipboard is the test that they agree.
 	''' </summary>
-	Private Sub ПреобразоватьИзXML(ByVal xmlData As String, ByVal selPage As posControls.SchedulerPage)
+	Private Sub ПреобразоватьИзXML(ByVal xmlData As String, ByVal selPage As Controls.SchedulerPage)
 		Dim xml As New Xml.XmlDocument
 		xml.XmlResolver = Nothing
 		xml.LoadXml(xmlData)
@@ -240,9 +240,9 @@ Partial Public Class MainForm
 							' are read. A node that throws midway therefore stays on the page
 							' with the values set so far, and the empty Catch moves on to the
 							' next node.
-							Dim fileItem As posControls.SongItem = _
+							Dim fileItem As Controls.SongItem = _
 							 CType(WeekScheduler.SchedulerPages(pageDay).Songs.Items.Add( _
-							  New posControls.SongItem(fileSource)), posControls.SongItem)
+							  New Controls.SongItem(fileSource)), Controls.SongItem)
 							fileItem.Day = pageDay
 							fileItem.Text = .ItemOf("name").Value()
 							fileItem.BeginTime = DateTime.Parse(.ItemOf("begintime").Value())
@@ -269,7 +269,7 @@ Partial Public Class MainForm
 							Dim pageDay As DayOfWeek = selPage.Day
 							Dim source As String = .ItemOf("path").Value()
 							Dim playlistName As String = .ItemOf("name").Value()
-							Dim playlistItem As posControls.PlaylistItem
+							Dim playlistItem As Controls.PlaylistItem
 							' An empty path marks a Windows Media Player library playlist,
 							' found again by name; Item(0) takes the first playlist with that
 							' name.
@@ -278,11 +278,11 @@ Partial Public Class MainForm
 								Dim wmp As New WindowsMediaPlayerClass
 								Dim wmplist As IWMPPlaylist = wmp.playlistCollection.getByName(playlistName).Item(0)
 								playlistItem = CType(WeekScheduler.SchedulerPages(pageDay).Playlists.Items.Add( _
-								 New posControls.PlaylistItem(wmplist)), posControls.PlaylistItem)
+								 New Controls.PlaylistItem(wmplist)), Controls.PlaylistItem)
 							Else
 								' Сторонний плейлист
 								playlistItem = CType(WeekScheduler.SchedulerPages(pageDay).Playlists.Items.Add( _
-								 New posControls.PlaylistItem(source)), posControls.PlaylistItem)
+								 New Controls.PlaylistItem(source)), Controls.PlaylistItem)
 							End If
 							playlistItem.Text = .ItemOf("title").Value()
 							playlistItem.BeginTime = DateTime.Parse(.ItemOf("begintime").Value())
@@ -317,7 +317,7 @@ Partial Public Class MainForm
 		' visible, which is each other day. i runs 0 to 6 as DayOfWeek, Sunday to Saturday.
 		Dim xmlData As String = ПреобразованиеВXML()
 		For i As Int32 = 0 To 6
-			Dim selPage As posControls.SchedulerPage = WeekScheduler.SchedulerPages(CType(i, DayOfWeek))
+			Dim selPage As Controls.SchedulerPage = WeekScheduler.SchedulerPages(CType(i, DayOfWeek))
 			If Not selPage.Visible Then
 				ПреобразоватьИзXML(xmlData, selPage)
 			End If
@@ -328,7 +328,7 @@ Partial Public Class MainForm
 
 #Region " ПОДГОТОВИТЬ ВОСПРОИЗВЕДЕНИЕ ЭЛЕМЕНТА "
 
-	Private Sub ПодготовитьПункт(ByVal item As posControls.SongItem)
+	Private Sub ПодготовитьПункт(ByVal item As Controls.SongItem)
 		' The item is always remembered. The player is configured at once only when it is idle
 		' (undefined, ready or stopped); otherwise the call returns after storing it.
 		m_WaitingSong = item
@@ -342,7 +342,7 @@ Partial Public Class MainForm
 		НастроитьПараметрыПлеера(m_WaitingSong)
 	End Sub
 
-	Private Sub ПодготовитьПункт(ByVal item As posControls.PlaylistItem)
+	Private Sub ПодготовитьПункт(ByVal item As Controls.PlaylistItem)
 		' The same rule applies to playlists on MediaPlayer2.
 		m_WaitingPlaylist = item
 		Select Case Me.MediaPlayer2.playState
@@ -449,7 +449,7 @@ Partial Public Class MainForm
 		' Other panels are hidden only when switching. A repeat call on a visible panel just
 		' refreshes the counts.
 		If Not SchedulerInfoPanel.Visible Then
-			Dim ip As posControls.InfoPanel
+			Dim ip As Controls.InfoPanel
 			For Each ip In m_InfoPanels.Values
 				ip.Enabled = False
 				ip.Visible = False
@@ -471,7 +471,7 @@ Partial Public Class MainForm
 	''' </summary>
 	Private Sub ShowSelectedItemInfoPanel()
 		If Not SchedulerInfoPanel.Visible Then
-			Dim ip As posControls.InfoPanel
+			Dim ip As Controls.InfoPanel
 			For Each ip In m_InfoPanels.Values
 				ip.Enabled = False
 				ip.Visible = False
@@ -485,9 +485,9 @@ Partial Public Class MainForm
 		SchedulerInfoPanel.Enabled = True
 	End Sub
 
-	Private Sub ShowFileInfoPanel(ByVal selItem As posControls.SongItem)
+	Private Sub ShowFileInfoPanel(ByVal selItem As Controls.SongItem)
 		If (Not Me.FileInfoPanel.Visible) Then
-			Dim ip As posControls.InfoPanel
+			Dim ip As Controls.InfoPanel
 			For Each ip In m_InfoPanels.Values
 				ip.Enabled = False
 				ip.Visible = False
@@ -536,9 +536,9 @@ Partial Public Class MainForm
 		FileInfoPanel.Enabled = True
 	End Sub
 
-	Private Sub ShowPlaylistInfoPanel(ByVal selItem As posControls.PlaylistItem)
+	Private Sub ShowPlaylistInfoPanel(ByVal selItem As Controls.PlaylistItem)
 		If Not PlaylistInfoPanel.Visible Then
-			Dim ip As posControls.InfoPanel
+			Dim ip As Controls.InfoPanel
 			For Each ip In m_InfoPanels.Values
 				ip.Enabled = False
 				ip.Visible = False
@@ -558,7 +558,7 @@ Partial Public Class MainForm
 
 	Private Sub ShowTipInfoPanel()
 		If Not TipInfoPanel.Visible Then
-			Dim ip As posControls.InfoPanel
+			Dim ip As Controls.InfoPanel
 			For Each ip In m_InfoPanels.Values
 				ip.Enabled = False
 				ip.Visible = False
@@ -576,7 +576,7 @@ Partial Public Class MainForm
 
 	Private Sub ShowUpdateInfoPanel()
 		If Not UpdateInfoPanel.Visible Then
-			Dim ip As posControls.InfoPanel
+			Dim ip As Controls.InfoPanel
 			For Each ip In m_InfoPanels.Values
 				ip.Enabled = False
 				ip.Visible = False

@@ -3,11 +3,11 @@ Option Explicit On
 
 Imports System.Threading
 Imports SortRoutines
-Imports dalraria.database
+Imports Dalraria.Mixplay.Data
 Imports System.Collections
 Imports System.Timers
 Imports WMP = WMPLib
-Imports dalraria.Mixplay.Mpa
+Imports Dalraria.Mixplay.Mpa
 Imports System.Media
 
 ' Основная форма приложения.
