@@ -9,16 +9,16 @@ Imports System.IO
 ''' excel.xsl stylesheet.
 ''' </summary>
 Public Class Convertor
-    Private m_Library As WeekScheduler
-    Public Sub New(ByVal Library As WeekScheduler)
-        Me.m_Library = Library
+    Private m_Scheduler As WeekScheduler
+    Public Sub New(ByVal scheduler As WeekScheduler)
+        Me.m_Scheduler = scheduler
     End Sub
     'Construct the schedule XML document that will be exported
     Private Function Convert() As XmlNode
         Dim i As Integer
         Dim Page As SchedulerPage
-        Dim XmlDocumnent As XmlDocument = New XmlDocument
-        XmlDocumnent.LoadXml("<Schedule><MediaItems /><PlaylistItems /></Schedule>")
+        Dim ScheduleXml As XmlDocument = New XmlDocument
+        ScheduleXml.LoadXml("<Schedule><MediaItems /><PlaylistItems /></Schedule>")
         Dim ParentNode As XmlNode
         Dim item As XmlNode
         Dim song As SongItem
@@ -26,100 +26,100 @@ Public Class Convertor
         Dim pitem As PlaylistItem
         ' Each page adds its songs and then its playlists. Items from every day share one
         ' list, told apart only by the day attribute.
-        For i = 0 To Me.m_Library.SchedulerPages.Count - 1
-            Page = Me.m_Library.SchedulerPages.Item(i)
+        For i = 0 To Me.m_Scheduler.SchedulerPages.Count - 1
+            Page = Me.m_Scheduler.SchedulerPages.Item(i)
             For Each song In Page.Songs.Items
-                item = XmlDocumnent.CreateElement("Media")
-                item.Attributes.Append(XmlDocumnent.CreateAttribute("day")).Value = song.Day
+                item = ScheduleXml.CreateElement("Media")
+                item.Attributes.Append(ScheduleXml.CreateAttribute("day")).Value = song.Day
                 ' AppendChild returns the new Media element, and the following fields are
                 ' added under it.
-                ParentNode = XmlDocumnent("Schedule").Item("MediaItems").AppendChild(item)
-                item = XmlDocumnent.CreateElement("Name")
+                ParentNode = ScheduleXml("Schedule").Item("MediaItems").AppendChild(item)
+                item = ScheduleXml.CreateElement("Name")
                 item.InnerText = song.Text
                 ParentNode.AppendChild(item)
-                item = XmlDocumnent.CreateElement("Path")
+                item = ScheduleXml.CreateElement("Path")
                 item.InnerText = song.Media.sourceURL
                 ParentNode.AppendChild(item)
 
-                item = XmlDocumnent.CreateElement("Duration")
+                item = ScheduleXml.CreateElement("Duration")
                 item.InnerText = song.Media.durationString
                 ParentNode.AppendChild(item)
 
-                item = XmlDocumnent.CreateElement("Volume")
+                item = ScheduleXml.CreateElement("Volume")
                 item.InnerText = song.Volume
                 ParentNode.AppendChild(item)
 
-                item = XmlDocumnent.CreateElement("BeginTime")
+                item = ScheduleXml.CreateElement("BeginTime")
                 ' The time is formatted in the current culture, so its text follows the user's
                 ' locale.
                 item.InnerText = song.BeginTime.ToLongTimeString()
                 ParentNode.AppendChild(item)
 
             Next
-            lv = Me.m_Library.SchedulerPages.Item(i).Playlists
+            lv = Me.m_Scheduler.SchedulerPages.Item(i).Playlists
             For Each pitem In lv.Items
-                item = XmlDocumnent.CreateElement("Playlist")
-                item.Attributes.Append(XmlDocumnent.CreateAttribute("day")).Value = Page.Day
-                ParentNode = XmlDocumnent("Schedule").Item("PlaylistItems").AppendChild(item)
-                item = XmlDocumnent.CreateElement("Name")
+                item = ScheduleXml.CreateElement("Playlist")
+                item.Attributes.Append(ScheduleXml.CreateAttribute("day")).Value = Page.Day
+                ParentNode = ScheduleXml("Schedule").Item("PlaylistItems").AppendChild(item)
+                item = ScheduleXml.CreateElement("Name")
                 item.InnerText = pitem.Playlist.name
                 ParentNode.AppendChild(item)
-                item = XmlDocumnent.CreateElement("Title")
+                item = ScheduleXml.CreateElement("Title")
                 item.InnerText = pitem.Text
                 ParentNode.AppendChild(item)
-                item = XmlDocumnent.CreateElement("Path")
+                item = ScheduleXml.CreateElement("Path")
                 item.InnerText = pitem.SourceURL
                 ParentNode.AppendChild(item)
 
-                item = XmlDocumnent.CreateElement("Volume")
+                item = ScheduleXml.CreateElement("Volume")
                 item.InnerText = pitem.Settings.volume
                 ParentNode.AppendChild(item)
-                item = XmlDocumnent.CreateElement("AutoRewind")
+                item = ScheduleXml.CreateElement("AutoRewind")
                 item.InnerText = pitem.Settings.getMode("autoRewind")
                 ParentNode.AppendChild(item)
-                item = XmlDocumnent.CreateElement("Shuffle")
+                item = ScheduleXml.CreateElement("Shuffle")
                 item.InnerText = pitem.Settings.getMode("shuffle")
                 ParentNode.AppendChild(item)
 
-                item = XmlDocumnent.CreateElement("Loop")
+                item = ScheduleXml.CreateElement("Loop")
                 item.InnerText = pitem.Settings.getMode("loop")
                 ParentNode.AppendChild(item)
 
-                item = XmlDocumnent.CreateElement("BeginTime")
+                item = ScheduleXml.CreateElement("BeginTime")
                 item.InnerText = pitem.BeginTime.ToLongTimeString()
                 ParentNode.AppendChild(item)
 
-                item = XmlDocumnent.CreateElement("FadeoutTime")
+                item = ScheduleXml.CreateElement("FadeoutTime")
                 item.InnerText = pitem.FadeoutTime.ToLongTimeString()
                 ParentNode.AppendChild(item)
 
-                item = XmlDocumnent.CreateElement("Duration")
+                item = ScheduleXml.CreateElement("Duration")
                 ' The duration is copied as shown in the third column of the list.
                 item.InnerText = pitem.SubItems(2).Text
                 ParentNode.AppendChild(item)
 
             Next
         Next
-        Return XmlDocumnent
+        Return ScheduleXml
     End Function
     Public Sub Export(ByVal FileName As String)
-        Dim exp As String
+        Dim extension As String
         Dim XmlDocument As New XmlDocument
         ' The declaration is added and the text parsed again so that a saved .xml file starts
         ' with a utf-8 declaration.
         XmlDocument.LoadXml("<?xml version='1.0' encoding='utf-8' ?>" & Me.Convert.OuterXml)
         Dim XslTransform As New XslTransform
-        Dim origXmlDocument As XPathNavigator = CType(XmlDocument, IXPathNavigable).CreateNavigator()
+        Dim origXmlDocument As XPathNavigator = XmlDocument.CreateNavigator()
         Try
             ' Lower-cased, so ".XML" and ".Xls" also match. Any other extension writes nothing
             ' and shows no message.
-            exp = System.IO.Path.GetExtension(FileName).ToLower
+            extension = System.IO.Path.GetExtension(FileName).ToLower
 
-            If exp = ".xml" Then
+            If extension = ".xml" Then
                 XmlDocument.Save(FileName)
                 Exit Sub
             End If
-            If exp = ".xls" Then
+            If extension = ".xls" Then
                 ' The stylesheet is read from beside the executable. If it is absent, the
                 ' FileNotFoundException handler below reports it.
                 XslTransform.Load(Application.StartupPath & "\excel.xsl")

@@ -156,14 +156,14 @@ Public Class JingleEditorDialog
 
         With JingleListView
 
-            Dim point1 As New Point(e.X, e.Y)
+            Dim screenPoint As New Point(e.X, e.Y)
             ' e.X and e.Y are screen coordinates, and GetItemAt needs client coordinates.
-            Dim point2 As Point = .PointToClient(point1)
-            Dim item1 As ListViewItem = JingleListView.GetItemAt(point2.X, point2.Y)
+            Dim clientPoint As Point = .PointToClient(screenPoint)
+            Dim targetItem As ListViewItem = JingleListView.GetItemAt(clientPoint.X, clientPoint.Y)
 
-            If item1 Is Nothing Then Return
+            If targetItem Is Nothing Then Return
 
-            Dim itemIndex As Integer = item1.Index
+            Dim itemIndex As Integer = targetItem.Index
             ' A VB array bound is the upper index, so this holds Count + 1 slots. It copies
             ' the selection before any row is removed.
             Dim selectedItems(JingleListView.SelectedItems.Count) As ListViewItem
@@ -171,7 +171,7 @@ Public Class JingleEditorDialog
             Dim i, j As Integer
 
             For i = 0 To JingleListView.SelectedItems.Count - 1
-                selectedItems(i) = CType(JingleListView.SelectedItems(i), ListViewItem)
+                selectedItems(i) = JingleListView.SelectedItems(i)
             Next
 
             For i = 0 To JingleListView.SelectedItems.Count - 1

@@ -295,8 +295,8 @@ Partial Public Class MainForm
     ''' When the demo limit elapses, a splash screen is shown and the main form closes.
     ''' </summary>
     Private Sub m_limitTimer_Elapsed(ByVal sender As Object, ByVal e As System.Timers.ElapsedEventArgs) Handles m_limitTimer.Elapsed
-        Dim fform As New SplashScreen()
-        fform.Show()
+        Dim splash As New SplashScreen()
+        splash.Show()
         Application.DoEvents()
         Close()
     End Sub
@@ -446,11 +446,11 @@ Partial Public Class MainForm
                 For Each f As String In .FileNames
                     Dim si As New SongItem(f)
                     If lb.Items.Count > 0 Then
-                        Dim prew As SongItem = lb.Items(lb.Items.Count - 1)
+                        Dim previous As SongItem = lb.Items(lb.Items.Count - 1)
                         ' A new song starts where the last song in the list ends. Duration is
                         ' added to an OA date, so it is in days. Example: 10:00 plus 0.0025 gives
                         ' 10:03:36. The first song in an empty list keeps its own BeginTime.
-                        si.BeginTime = DateTime.FromOADate(prew.BeginTime.ToOADate() + prew.Duration)
+                        si.BeginTime = DateTime.FromOADate(previous.BeginTime.ToOADate() + previous.Duration)
                     End If
                     lb.Items.Add(si)
                     Me.AddFileProgress.Value += 1 : Application.DoEvents()
@@ -501,14 +501,14 @@ Partial Public Class MainForm
 
     Friend Sub CreateNewPlaylist()
         Dim fPlaylistEditor As New PlaylistEditor()
-        Dim osfd As New SaveFileDialog
-        With osfd
+        Dim saveDialog As New SaveFileDialog
+        With saveDialog
             .Title = "Сохранить файл плейлиста"
             .Filter = "Список воспроизведений WPL (*.wpl)|*.wpl" & _
                       "|Список воспроизведений M3U (*.m3u)|*.m3u"
             .DefaultExt = "wpl"
             If .ShowDialog = Windows.Forms.DialogResult.OK Then
-                Select Case Path.GetExtension(osfd.FileName).ToLower()
+                Select Case Path.GetExtension(saveDialog.FileName).ToLower()
                     Case ".wpl"
                         Dim xdoc As New XmlDocument()
                         ' An empty playlist file is written first so that PlaylistItem can open
@@ -518,17 +518,17 @@ Partial Public Class MainForm
                               Application.ProductVersion & _
                               "'/><title /></head><body><seq /></body></smil>")
                         xdoc("smil")("head")("title").InnerText = _
-                            Path.GetFileNameWithoutExtension(osfd.FileName)
-                        xdoc.Save(osfd.FileName)
+                            Path.GetFileNameWithoutExtension(saveDialog.FileName)
+                        xdoc.Save(saveDialog.FileName)
                     Case ".m3u"
-                        Dim fs As New FileStream(osfd.FileName, FileMode.Create, FileAccess.Write)
+                        Dim fs As New FileStream(saveDialog.FileName, FileMode.Create, FileAccess.Write)
                         Dim sw As New StreamWriter(fs, System.Text.Encoding.Default)
                         sw.WriteLine("#EXTM3U")
                         sw.Close()
                 End Select
                 Dim wp As WMPLib.IWMPPlaylist = MediaPlayer1.newPlaylist( _
-                            Path.GetFileNameWithoutExtension(osfd.FileName), osfd.FileName)
-                Dim pi As New Controls.PlaylistItem(osfd.FileName)
+                            Path.GetFileNameWithoutExtension(saveDialog.FileName), saveDialog.FileName)
+                Dim pi As New Controls.PlaylistItem(saveDialog.FileName)
                 fPlaylistEditor.Playlist = pi
                 ' If the editor is cancelled, the empty file stays on disk and nothing is added to
                 ' the schedule.
