@@ -48,7 +48,7 @@ Public Class AboutDialog
     Private Sub HomePageLink_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles HomePageLink.LinkClicked
         ' The shown text is the address that opens, so the link text must stay the raw HomeSite
         ' value.
-        Process.Start(CType(HomePageLink, System.Windows.Forms.LinkLabel).Text)
+        Process.Start(HomePageLink.Text)
     End Sub
 
 #End Region

@@ -53,10 +53,10 @@ Public Class AddPlaylistFromLibraryDialog
 
     Private Sub AddPlaylistFromLibraryDialog_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim i As Integer
-        ' With an empty library x is -1 and the loop adds nothing.
-        Dim x As Integer = m_PlaylistArray.count - 1
+        ' With an empty library lastIndex is -1 and the loop adds nothing.
+        Dim lastIndex As Integer = m_PlaylistArray.count - 1
         'Adding items from playlist array into the playlistview box 
-        For i = 0 To x
+        For i = 0 To lastIndex
             Try
                 ' Shows image 2 from Icons16 next to each name.
                 Me.Playlists.Items.Add(m_PlaylistArray.Item(i).name, 2)

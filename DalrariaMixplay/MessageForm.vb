@@ -7,12 +7,12 @@ Module MessageDialog
             .Label1.Text = text
         End With
 
-        Dim result
+        Dim result As DialogResult
 
         ' CloseButton is both the OK button and the cancel button, so Escape closes the form too.
         result = messageForm.ShowDialog()
         messageForm.Dispose()
-        Return CType(result, DialogResult)
+        Return result
     End Function
 End Module
 
